@@ -388,7 +388,7 @@ Public Class frmDist
     End Sub
 
     Private Sub btPrjIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btPrjIn.Click
-        Dim dlgPrj As New GeoLibrary.frmProjection(ActiveProj)
+        Dim dlgPrj As New frmProjection(ActiveProj)
         If dlgPrj.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' Update projection

@@ -74,8 +74,8 @@ Public Class frmMain
         ' Both shifts start at zero, so the WGS 84 step changes nothing until parameters are set.
         TargetToWGS84 = SourceToWGS84
         'set geographic coordinates (WGS 84)
-        SourceGeoPoint.X = ExtMath.DegRad(11.10998)
-        SourceGeoPoint.Y = ExtMath.DegRad(46.129047)
+        SourceGeoPoint.X = MathFunctions.DegRad(11.10998)
+        SourceGeoPoint.Y = MathFunctions.DegRad(46.129047)
         SourceGeoPoint.Z = 222
         'transform the geographic coordinate to 3D geocentric
         SourceXYZPoint = GeoFunction.LL2XYZ(SourceEllipsoid, SourceGeoPoint)

@@ -5,6 +5,27 @@ Public Class frmProjection
     ''' layout.
     ''' </summary>
     Public ActiveProjParam As ProjectionParam
+
+    ''' <summary>
+    ''' The dialog edits its own copy of the projection given.
+    ''' </summary>
+    Public Sub New(ByVal Projection As ProjectionParam)
+        InitializeComponent()
+        ActiveProjParam = Projection
+    End Sub
+
+    ''' <summary>
+    ''' The projection chosen; a UTM zone comes with its own Transverse Mercator values.
+    ''' </summary>
+    Public ReadOnly Property SelectedProjection As ProjectionParam
+        Get
+            If ActiveProjParam.Method = "UTM" Then
+                Return ProjectionParam.SetUTM(ActiveProjParam.UTMzone, ActiveProjParam.IsNorthHemisphere)
+            End If
+            Return ActiveProjParam
+        End Get
+    End Property
+
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -37,40 +58,40 @@ Public Class frmProjection
             Case 0
                 ActiveProjParam.Method = "Merc"
                 ' Angles are typed in degrees and stored in radians.
-                ActiveProjParam.Lon0 = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.K0 = CType(tbParam2.Text, Double)
-                ActiveProjParam.X0 = CType(tbParam3.Text, Double)
-                ActiveProjParam.Y0 = CType(tbParam4.Text, Double)
+                ActiveProjParam.LongOrigin = DegRad(CType(tbParam1.Text, Double))
+                ActiveProjParam.OriginScale = CType(tbParam2.Text, Double)
+                ActiveProjParam.FalseEasting = CType(tbParam3.Text, Double)
+                ActiveProjParam.FalseNorthing = CType(tbParam4.Text, Double)
             Case 1
                 ActiveProjParam.Method = "TMerc"
-                ActiveProjParam.Lat0 = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.Lon0 = DegRad(CType(tbParam2.Text, Double))
-                ActiveProjParam.K0 = CType(tbParam3.Text, Double)
-                ActiveProjParam.X0 = CType(tbParam4.Text, Double)
-                ActiveProjParam.Y0 = CType(tbParam5.Text, Double)
+                ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
+                ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
+                ActiveProjParam.OriginScale = CType(tbParam3.Text, Double)
+                ActiveProjParam.FalseEasting = CType(tbParam4.Text, Double)
+                ActiveProjParam.FalseNorthing = CType(tbParam5.Text, Double)
             Case 2
                 ActiveProjParam.Method = "UTM"
                 ' Only an exact upper-case "N" sets the northern hemisphere; "n" or any other text
                 ' counts as south.
-                ActiveProjParam.UTMZone = CType(tbParam1.Text, Integer)
-                ActiveProjParam.Hemisphere = False
-                If tbParam2.Text = "N" Then ActiveProjParam.Hemisphere = True
+                ActiveProjParam.UTMzone = CType(tbParam1.Text, Integer)
+                ActiveProjParam.IsNorthHemisphere = False
+                If tbParam2.Text = "N" Then ActiveProjParam.IsNorthHemisphere = True
             Case 3
                 ActiveProjParam.Method = "LCC1"
-                ActiveProjParam.Lat0 = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.Lon0 = DegRad(CType(tbParam2.Text, Double))
-                ActiveProjParam.K0 = CType(tbParam3.Text, Double)
-                ActiveProjParam.X0 = CType(tbParam4.Text, Double)
-                ActiveProjParam.Y0 = CType(tbParam5.Text, Double)
+                ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
+                ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
+                ActiveProjParam.OriginScale = CType(tbParam3.Text, Double)
+                ActiveProjParam.FalseEasting = CType(tbParam4.Text, Double)
+                ActiveProjParam.FalseNorthing = CType(tbParam5.Text, Double)
             Case 4
-                ' LCC2 has no scale factor box, so K0 keeps whatever value it held before.
+                ' LCC2 has no scale factor box, so OriginScale keeps whatever value it held before.
                 ActiveProjParam.Method = "LCC2"
-                ActiveProjParam.Lat0 = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.Lon0 = DegRad(CType(tbParam2.Text, Double))
-                ActiveProjParam.Lat1 = DegRad(CType(tbParam3.Text, Double))
-                ActiveProjParam.Lat2 = DegRad(CType(tbParam4.Text, Double))
-                ActiveProjParam.X0 = CType(tbParam5.Text, Double)
-                ActiveProjParam.Y0 = CType(tbParam6.Text, Double)
+                ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
+                ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
+                ActiveProjParam.FirstParallel = DegRad(CType(tbParam3.Text, Double))
+                ActiveProjParam.SecondParallel = DegRad(CType(tbParam4.Text, Double))
+                ActiveProjParam.FalseEasting = CType(tbParam5.Text, Double)
+                ActiveProjParam.FalseNorthing = CType(tbParam6.Text, Double)
         End Select
         ' Redraws from the stored values so the text takes the fixed format, e.g. "0.9996" becomes
         ' "0.999600000".
@@ -101,8 +122,8 @@ Public Class frmProjection
                 Me.lblParam6.Visible = False
                 Me.lblParam7.Visible = False
                 ' The zone is zero-padded to two digits, e.g. 5 shows as "05".
-                Me.tbParam1.Text = Format(ActiveProjParam.UTMZone, "00")
-                If ActiveProjParam.Hemisphere Then Me.tbParam2.Text = "N" Else Me.tbParam2.Text = "S"
+                Me.tbParam1.Text = Format(ActiveProjParam.UTMzone, "00")
+                If ActiveProjParam.IsNorthHemisphere Then Me.tbParam2.Text = "N" Else Me.tbParam2.Text = "S"
                 Me.tbParam3.Text = ""
                 Me.tbParam4.Text = ""
                 Me.tbParam5.Text = ""
@@ -133,11 +154,11 @@ Public Class frmProjection
                 Me.lblParam7.Visible = False
                 ' Degrees are shown with six decimals and at least two integer digits: 3 shows as
                 ' "03.000000" and -3 as "-03.000000".
-                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.Lat0), "00.000000")
-                Me.tbParam2.Text = Format(RadDeg(ActiveProjParam.Lon0), "00.000000")
-                Me.tbParam3.Text = Format(ActiveProjParam.K0, "0.000000000")
-                Me.tbParam4.Text = Format(ActiveProjParam.X0, "0.000")
-                Me.tbParam5.Text = Format(ActiveProjParam.Y0, "0.000")
+                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.LatOrigin), "00.000000")
+                Me.tbParam2.Text = Format(RadDeg(ActiveProjParam.LongOrigin), "00.000000")
+                Me.tbParam3.Text = Format(ActiveProjParam.OriginScale, "0.000000000")
+                Me.tbParam4.Text = Format(ActiveProjParam.FalseEasting, "0.000")
+                Me.tbParam5.Text = Format(ActiveProjParam.FalseNorthing, "0.000")
                 Me.tbParam6.Text = ""
                 Me.tbParam7.Text = ""
                 Me.tbParam1.Enabled = True
@@ -163,10 +184,10 @@ Public Class frmProjection
                 Me.lblParam5.Visible = True
                 Me.lblParam6.Visible = False
                 Me.lblParam7.Visible = False
-                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.Lon0), "00.000000")
-                Me.tbParam2.Text = Format(ActiveProjParam.K0, "0.000000000")
-                Me.tbParam3.Text = Format(ActiveProjParam.X0, "0.000")
-                Me.tbParam4.Text = Format(ActiveProjParam.Y0, "0.000")
+                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.LongOrigin), "00.000000")
+                Me.tbParam2.Text = Format(ActiveProjParam.OriginScale, "0.000000000")
+                Me.tbParam3.Text = Format(ActiveProjParam.FalseEasting, "0.000")
+                Me.tbParam4.Text = Format(ActiveProjParam.FalseNorthing, "0.000")
                 Me.tbParam5.Text = ""
                 Me.tbParam6.Text = ""
                 Me.tbParam7.Text = ""
@@ -193,11 +214,11 @@ Public Class frmProjection
                 Me.lblParam5.Visible = True
                 Me.lblParam6.Visible = False
                 Me.lblParam7.Visible = False
-                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.Lat0), "00.000000")
-                Me.tbParam2.Text = Format(RadDeg(ActiveProjParam.Lon0), "00.000000")
-                Me.tbParam3.Text = Format(ActiveProjParam.K0, "0.000000000")
-                Me.tbParam4.Text = Format(ActiveProjParam.X0, "0.000")
-                Me.tbParam5.Text = Format(ActiveProjParam.Y0, "0.000")
+                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.LatOrigin), "00.000000")
+                Me.tbParam2.Text = Format(RadDeg(ActiveProjParam.LongOrigin), "00.000000")
+                Me.tbParam3.Text = Format(ActiveProjParam.OriginScale, "0.000000000")
+                Me.tbParam4.Text = Format(ActiveProjParam.FalseEasting, "0.000")
+                Me.tbParam5.Text = Format(ActiveProjParam.FalseNorthing, "0.000")
                 Me.tbParam6.Text = ""
                 Me.tbParam7.Text = ""
                 Me.tbParam1.Enabled = True
@@ -223,12 +244,12 @@ Public Class frmProjection
                 Me.lblParam5.Visible = True
                 Me.lblParam6.Visible = True
                 Me.lblParam7.Visible = False
-                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.Lat0), "00.000000")
-                Me.tbParam2.Text = Format(RadDeg(ActiveProjParam.Lon0), "00.000000")
-                Me.tbParam3.Text = Format(RadDeg(ActiveProjParam.Lat1), "00.000000")
-                Me.tbParam4.Text = Format(RadDeg(ActiveProjParam.Lat2), "00.000000")
-                Me.tbParam5.Text = Format(ActiveProjParam.X0, "0.000")
-                Me.tbParam6.Text = Format(ActiveProjParam.Y0, "0.000")
+                Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.LatOrigin), "00.000000")
+                Me.tbParam2.Text = Format(RadDeg(ActiveProjParam.LongOrigin), "00.000000")
+                Me.tbParam3.Text = Format(RadDeg(ActiveProjParam.FirstParallel), "00.000000")
+                Me.tbParam4.Text = Format(RadDeg(ActiveProjParam.SecondParallel), "00.000000")
+                Me.tbParam5.Text = Format(ActiveProjParam.FalseEasting, "0.000")
+                Me.tbParam6.Text = Format(ActiveProjParam.FalseNorthing, "0.000")
                 Me.tbParam7.Text = ""
                 Me.tbParam1.Enabled = True
                 Me.tbParam2.Enabled = True
