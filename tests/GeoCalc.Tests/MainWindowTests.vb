@@ -14,7 +14,8 @@ Public Class MainWindowTests
         Assert.Equal("222.0000", Main.tbTPelev.Text)
         Assert.Equal("UTM Zone 32 North", Main.lblSprj.Text)
         Assert.Equal("UTM Zone 33 North", Main.lblTprj.Text)
-        Assert.StartsWith("X:4345157.26 Y:853271.98 Z:4575360.07", Main.StatusXYZ.Text)
+        Assert.Equal("X:4345157.26 Y:853271.98 Z:4575360.07", Main.StatusXYZ.Text)
+        Assert.Equal("11°06'35.928""E 46°07'44.569""N 222.00", Main.StatusLL.Text)
         Main.Close()
     End Sub
 
