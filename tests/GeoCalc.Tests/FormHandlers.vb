@@ -13,3 +13,43 @@ Friend Module FormHandlers
     End Sub
 
 End Module
+
+''' <summary>
+''' Answers the next modal form of type T that a handler opens: once the form is open, the
+''' action sets its controls and ends it, as a user would. A check that fails in the action
+''' closes the form and is thrown again when the answer is disposed.
+''' </summary>
+Friend Class DialogAnswer(Of T As Form)
+    Implements IDisposable
+
+    Private WithEvents Poll As New Timer With {.Interval = 50}
+    Private ReadOnly Answer As Action(Of T)
+    Private Failure As Exception
+
+    Friend Sub New(ByVal Answer As Action(Of T))
+        Me.Answer = Answer
+        Poll.Start()
+    End Sub
+
+    Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
+        For Each Open As Form In Application.OpenForms
+            If TypeOf Open Is T AndAlso Open.Visible Then
+                Poll.Stop()
+                Try
+                    Answer(DirectCast(Open, T))
+                Catch ex As Exception
+                    ' a failed check ends the dialog, and the test fails when the answer ends
+                    Failure = ex
+                    Open.Close()
+                End Try
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Poll.Dispose()
+        If Failure IsNot Nothing Then Throw Failure
+    End Sub
+
+End Class
