@@ -932,7 +932,7 @@ Public Class frmBatchConv
     Private Sub LblInFile_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblInFile.TextChanged
         Dim Inc As Integer = 1
         Dim OutPath As String
-        Dim Dix As Integer = InStrRev(LblInFile.Text, "\")
+        Dim Dix As Integer = InStrRev(LblInFile.Text, IO.Path.DirectorySeparatorChar)
         Dim dir As String = Microsoft.VisualBasic.Left(LblInFile.Text, Dix)
         Dim Dit As Integer
         Dim Ext As String

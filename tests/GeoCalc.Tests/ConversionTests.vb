@@ -48,7 +48,7 @@ Public Class ConversionTests
     <InlineData("LCC1")>
     <InlineData("LCC2")>
     Public Sub ProjectionMethodsMatchReferenceBothWays(ByVal Method As String)
-        Dim Ell As Ellipsoid = Nothing, Proj As ProjectionParam, G As Point3D, E, N As Double
+        Dim Ell As Ellipsoid = Nothing, Proj As ProjectionParam = Nothing, G As Point3D, E, N As Double
         ProjectionCase(Method, Ell, Proj, G, E, N)
         Dim Prj, Xyz, Back As Point3D
         ' geographic input

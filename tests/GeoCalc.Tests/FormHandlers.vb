@@ -15,7 +15,8 @@ Friend Module FormHandlers
 End Module
 
 ''' <summary>
-''' Answers the next modal form of type T that a handler opens: once the form is open, the
+''' Answers the next modal form of type T (and that title, where one is given) that a handler
+''' opens: once the form is open, the
 ''' action sets its controls and ends it, as a user would. A check that fails in the action
 ''' closes the form and is thrown again when the answer is disposed.
 ''' </summary>
@@ -24,16 +25,21 @@ Friend Class DialogAnswer(Of T As Form)
 
     Private WithEvents Poll As New Timer With {.Interval = 50}
     Private ReadOnly Answer As Action(Of T)
+    Private ReadOnly Title As String
     Private Failure As Exception
 
-    Friend Sub New(ByVal Answer As Action(Of T))
+    Friend Sub New(ByVal Answer As Action(Of T), Optional ByVal Title As String = Nothing)
         Me.Answer = Answer
+        Me.Title = Title
         Poll.Start()
     End Sub
 
     Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
-        For Each Open As Form In Application.OpenForms
-            If TypeOf Open Is T AndAlso Open.Visible Then
+        ' the newest first; a message box is not among the open forms, but it is the active one
+        Dim Forms As New List(Of Form)(Application.OpenForms.Cast(Of Form)().Reverse())
+        If Form.ActiveForm IsNot Nothing Then Forms.Insert(0, Form.ActiveForm)
+        For Each Open As Form In Forms
+            If TypeOf Open Is T AndAlso Open.Visible AndAlso (Title Is Nothing OrElse Open.Text = Title) Then
                 Poll.Stop()
                 Try
                     Answer(DirectCast(Open, T))
