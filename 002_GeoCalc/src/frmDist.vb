@@ -129,8 +129,8 @@ Public Class frmDist
                 lblSprj.Text = "Lambert Conformal Conical projection (2 standard parallels)" & vbCrLf
                 lblSprj.Text = lblSprj.Text & "Origin:" & FormatDMS(ActiveProj.LatOrigin, DmsFormat.DdMm_mmDot, , , True)
                 lblSprj.Text = lblSprj.Text & " " & FormatDMS(ActiveProj.LongOrigin, DmsFormat.DdMm_mmDot, , , False) & vbCrLf
-                lblSprj.Text = lblSprj.Text & "1st parallel:" & FormatDMS(ActiveProj.LatOrigin, DmsFormat.DdMm_mmDot, , , True)
-                lblSprj.Text = lblSprj.Text & " 2nd parallel" & FormatDMS(ActiveProj.LongOrigin, DmsFormat.DdMm_mmDot, , , False) & vbCrLf
+                lblSprj.Text = lblSprj.Text & "1st parallel:" & FormatDMS(ActiveProj.FirstParallel, DmsFormat.DdMm_mmDot, , , True)
+                lblSprj.Text = lblSprj.Text & " 2nd parallel" & FormatDMS(ActiveProj.SecondParallel, DmsFormat.DdMm_mmDot, , , True) & vbCrLf
                 lblSprj.Text = lblSprj.Text & "False Easting:" & Format(ActiveProj.FalseEasting, "0.000") & " False Northing:" & Format(ActiveProj.FalseNorthing, "0.000") & vbCrLf
             Case Else
                 lblSprj.Text = ActiveProj.Method
