@@ -141,7 +141,6 @@ Public Module GeoFunction
     Public Function EN2LL(ByVal Ell As Ellipsoid, ByVal Proj As ProjectionParam, ByVal Prj As Point3D) As Point3D
         Dim G As Point3D
         G.Z = Prj.Z
-        Dim e As Double = Math.Sqrt(Eccentricity2(Ell))
         Select Case Proj.Method
             Case "UTM"
                 TMercReverse(Ell, UTMparam(Proj), Prj, G)
