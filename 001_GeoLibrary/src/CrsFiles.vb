@@ -2,6 +2,18 @@ Imports System.IO
 
 Public Module CrsFiles
 
+    ''' <summary>
+    ''' Numbers in the .crsx and .prj files take a decimal point whatever the culture, so that the
+    ''' comma lists split back as written.
+    ''' </summary>
+    Private Function NumberText(ByVal Value As Double) As String
+        Return Value.ToString(Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Function NumberValue(ByVal Text As String) As Double
+        Return Double.Parse(Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture)
+    End Function
+
 #Region "ASCII"
 
     Function SaveDatum(ByVal FileName As String, ByVal Ellipsoid As Ellipsoid, ByVal Projection As ProjectionParam, ByVal ConversionParam As ConversionParameters) As Boolean
@@ -270,7 +282,7 @@ Public Module CrsFiles
         Try
 
             ' A root without a version attribute fails here and returns False.
-            vers = CDec(cdocument.Root.Attribute("version").Value)
+            vers = Decimal.Parse(cdocument.Root.Attribute("version").Value, Globalization.CultureInfo.InvariantCulture)
 
         Catch ex As Exception
             Return False
@@ -288,8 +300,8 @@ Public Module CrsFiles
 
                     ellipsoidID = CInt(datEllips.Element("code").Value)
                     datumName = datEllips.Element("name").Value
-                    majoraxis = CDbl(datEllips.Element("semimajoraxis").Value)
-                    invflat = CDbl(datEllips.Element("inverseflattening").Value)
+                    majoraxis = NumberValue(datEllips.Element("semimajoraxis").Value)
+                    invflat = NumberValue(datEllips.Element("inverseflattening").Value)
 
                     Ellipsoid = New Ellipsoid(ellipsoidID, datumName, majoraxis, invflat)
 
@@ -331,18 +343,18 @@ Public Module CrsFiles
                                 latlongunit = dummy.Attribute("unit").Value
                                 ' Fewer than two comma-separated values throws and returns False.
                                 datasplit = Split(dummy.Value, ",")
-                                latorig = CDbl(datasplit(0))
-                                centrallong = CDbl(datasplit(1))
+                                latorig = NumberValue(datasplit(0))
+                                centrallong = NumberValue(datasplit(1))
                                 ' A unit starting with D is converted from degrees. Any other unit
                                 ' is taken as radians.
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
                                 End If
-                                scale = CDbl(datprojcs.Element("scalefactor").Value)
+                                scale = NumberValue(datprojcs.Element("scalefactor").Value)
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
-                                falseeast = CDbl(datasplit(0))
-                                falsenorth = CDbl(datasplit(1))
+                                falseeast = NumberValue(datasplit(0))
+                                falsenorth = NumberValue(datasplit(1))
                                 ' origin holds longitude then latitude as SaveDatumX writes it, so
                                 ' latorig receives the longitude here; passing centrallong first
                                 ' hands SetTMerc latitude then longitude, the same order LoadDatum
@@ -352,16 +364,16 @@ Public Module CrsFiles
                                 Dim dummy As XElement = datprojcs.Element("origin")
                                 latlongunit = dummy.Attribute("unit").Value
                                 datasplit = Split(dummy.Value, ",")
-                                latorig = CDbl(datasplit(0))
-                                centrallong = CDbl(datasplit(1))
+                                latorig = NumberValue(datasplit(0))
+                                centrallong = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
                                 End If
-                                scale = CDbl(datprojcs.Element("scalefactor").Value)
+                                scale = NumberValue(datprojcs.Element("scalefactor").Value)
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
-                                falseeast = CDbl(datasplit(0))
-                                falsenorth = CDbl(datasplit(1))
+                                falseeast = NumberValue(datasplit(0))
+                                falsenorth = NumberValue(datasplit(1))
                                 ' latorig holds the first origin value, the longitude, so SetMerc
                                 ' receives the longitude as LoadDatum passes it.
                                 Projection = ProjectionParam.SetMerc(latorig, scale, falseeast, falsenorth, eps)
@@ -369,16 +381,16 @@ Public Module CrsFiles
                                 Dim dummy As XElement = datprojcs.Element("origin")
                                 latlongunit = dummy.Attribute("unit").Value
                                 datasplit = Split(dummy.Value, ",")
-                                latorig = CDbl(datasplit(0))
-                                centrallong = CDbl(datasplit(1))
+                                latorig = NumberValue(datasplit(0))
+                                centrallong = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
                                 End If
-                                scale = CDbl(datprojcs.Element("scalefactor").Value)
+                                scale = NumberValue(datprojcs.Element("scalefactor").Value)
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
-                                falseeast = CDbl(datasplit(0))
-                                falsenorth = CDbl(datasplit(1))
+                                falseeast = NumberValue(datasplit(0))
+                                falsenorth = NumberValue(datasplit(1))
                                 ' Arguments reach SetLambertConical1parallel as latitude then
                                 ' longitude, because the origin values are read into swapped
                                 ' names.
@@ -387,8 +399,8 @@ Public Module CrsFiles
                                 Dim dummy As XElement = datprojcs.Element("origin")
                                 latlongunit = dummy.Attribute("unit").Value
                                 datasplit = Split(dummy.Value, ",")
-                                latorig = CDbl(datasplit(0))
-                                centrallong = CDbl(datasplit(1))
+                                latorig = NumberValue(datasplit(0))
+                                centrallong = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
@@ -396,15 +408,15 @@ Public Module CrsFiles
                                 dummy = datprojcs.Element("stdparallel")
                                 latlongunit = dummy.Attribute("unit").Value
                                 datasplit = Split(dummy.Value, ",")
-                                standparA = CDbl(datasplit(0))
-                                standparB = CDbl(datasplit(1))
+                                standparA = NumberValue(datasplit(0))
+                                standparB = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     standparA = MathFunctions.DegRad(standparA)
                                     standparB = MathFunctions.DegRad(standparB)
                                 End If
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
-                                falseeast = CDbl(datasplit(0))
-                                falsenorth = CDbl(datasplit(1))
+                                falseeast = NumberValue(datasplit(0))
+                                falsenorth = NumberValue(datasplit(1))
                                 ' Same swapped order as the other cases, so the call gets
                                 ' latitude, longitude, then the two standard parallels in radians.
                                 Projection = ProjectionParam.SetLambertConical2parallels(centrallong, latorig, standparA, standparB, falseeast, falsenorth, eps)
@@ -439,9 +451,9 @@ Public Module CrsFiles
                         Case "G" 'pure geocentric
 
                             datasplit = Split(datconv.Element("shift").Value, ",")
-                            delx = CDbl(datasplit(0))
-                            dely = CDbl(datasplit(1))
-                            delz = CDbl(datasplit(2))
+                            delx = NumberValue(datasplit(0))
+                            dely = NumberValue(datasplit(1))
+                            delz = NumberValue(datasplit(2))
 
                             ConversionParam = ConversionParameters.SetConversion(delx, dely, delz, datumeps)
 
@@ -449,13 +461,13 @@ Public Module CrsFiles
 
                             'full
                             datasplit = Split(datconv.Element("shift").Value, ",")
-                            delx = CDbl(datasplit(0))
-                            dely = CDbl(datasplit(1))
-                            delz = CDbl(datasplit(2))
+                            delx = NumberValue(datasplit(0))
+                            dely = NumberValue(datasplit(1))
+                            delz = NumberValue(datasplit(2))
                             datasplit = Split(datconv.Element("rotation").Value, ",")
-                            rotx = CDbl(datasplit(0))
-                            roty = CDbl(datasplit(1))
-                            rotz = CDbl(datasplit(2))
+                            rotx = NumberValue(datasplit(0))
+                            roty = NumberValue(datasplit(1))
+                            rotz = NumberValue(datasplit(2))
                             ' The rotation element must have a unit attribute, or the load returns
                             ' False.
                             latlongunit = datconv.Element("rotation").Attribute("unit").Value
@@ -472,7 +484,7 @@ Public Module CrsFiles
                                     rotz = MathFunctions.DegRad(rotz / 3600.0)
                             End Select
                             ' The scale factor is taken in ppm and passed on unchanged.
-                            ppm = CDbl(datconv.Element("scalefactor").Value)
+                            ppm = NumberValue(datconv.Element("scalefactor").Value)
                             If method = "P" Then
                                 ConversionParam = ConversionParameters.SetConversion(delx, dely, delz, rotx, roty, rotz, ppm, True, datumeps)
                             Else
@@ -483,13 +495,13 @@ Public Module CrsFiles
 
                             'full
                             datasplit = Split(datconv.Element("shift").Value, ",")
-                            delx = CDbl(datasplit(0))
-                            dely = CDbl(datasplit(1))
-                            delz = CDbl(datasplit(2))
+                            delx = NumberValue(datasplit(0))
+                            dely = NumberValue(datasplit(1))
+                            delz = NumberValue(datasplit(2))
                             datasplit = Split(datconv.Element("rotation").Value, ",")
-                            rotx = CDbl(datasplit(0))
-                            roty = CDbl(datasplit(1))
-                            rotz = CDbl(datasplit(2))
+                            rotx = NumberValue(datasplit(0))
+                            roty = NumberValue(datasplit(1))
+                            rotz = NumberValue(datasplit(2))
                             latlongunit = datconv.Element("rotation").Attribute("unit").Value
                             Select Case UCase(Left(latlongunit, 3))
                                 Case "DEG"
@@ -501,11 +513,11 @@ Public Module CrsFiles
                                     roty = MathFunctions.DegRad(roty / 3600.0)
                                     rotz = MathFunctions.DegRad(rotz / 3600.0)
                             End Select
-                            ppm = CDbl(datconv.Element("scalefactor").Value)
+                            ppm = NumberValue(datconv.Element("scalefactor").Value)
                             datasplit = Split(datconv.Element("referencepoint").Value, ",")
-                            refpointX = CDbl(datasplit(0))
-                            refpointY = CDbl(datasplit(1))
-                            refpointZ = CDbl(datasplit(2))
+                            refpointX = NumberValue(datasplit(0))
+                            refpointY = NumberValue(datasplit(1))
+                            refpointZ = NumberValue(datasplit(2))
                             ConversionParam = ConversionParameters.SetConversion(delx, dely, delz, rotx, roty, rotz, ppm, refpointX, refpointY, refpointZ, datumeps)
 
                         ' Any other initial gives a zero shift that still keeps the datum name.
@@ -552,9 +564,9 @@ Public Module CrsFiles
         secondelement = New XElement("name")
         secondelement.Value = Ellipsoid.Name
         thirdelement = New XElement("semimajoraxis")
-        thirdelement.Value = CStr(Ellipsoid.SemiMayorAxis)
+        thirdelement.Value = NumberText(Ellipsoid.SemiMayorAxis)
         codeElement = New XElement("inverseflattening")
-        codeElement.Value = CStr(Ellipsoid.InvFlattening)
+        codeElement.Value = NumberText(Ellipsoid.InvFlattening)
 
         ellipsoidElement.Add(datumElement)
         ellipsoidElement.Add(secondelement)
@@ -580,22 +592,22 @@ Public Module CrsFiles
                 projectionElement02.SetAttributeValue("method", "TMerc")
                 ' Written as longitude then latitude in degrees with unit "deg", which LoadDatumX
                 ' converts back to radians.
-                Dim long00 = New XElement("origin", CStr(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & CStr(MathFunctions.RadDeg(Projection.LatOrigin)))
+                Dim long00 = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
                 long00.SetAttributeValue("unit", "deg")
                 projectionElement02.Add(long00)
-                projectionElement02.Add(New XElement("scalefactor", CStr(Projection.OriginScale)))
-                projectionElement02.Add(New XElement("falsecoords", CStr(Projection.FalseEasting) & "," & CStr(Projection.FalseNorthing)))
+                projectionElement02.Add(New XElement("scalefactor", NumberText(Projection.OriginScale)))
+                projectionElement02.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
 
             Case "MERC"
 
                 projectionElement02.SetAttributeValue("method", "Merc")
                 Dim long03 = New XElement("origin")
                 long03.SetAttributeValue("unit", "deg")
-                long03.Value = CStr(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & CStr(MathFunctions.RadDeg(Projection.LatOrigin))
+                long03.Value = NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin))
                 Dim longorig04 = New XElement("scalefactor")
-                longorig04.Value = CStr(Projection.OriginScale)
+                longorig04.Value = NumberText(Projection.OriginScale)
                 Dim long05 = New XElement("falsecoords")
-                long05.Value = CStr(Projection.FalseEasting) & "," & CStr(Projection.FalseNorthing)
+                long05.Value = NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)
 
                 projectionElement02.Add(long03)
                 projectionElement02.Add(longorig04)
@@ -604,22 +616,22 @@ Public Module CrsFiles
             Case "LCC1"
 
                 projectionElement02.SetAttributeValue("method", "LCC1")
-                Dim long01 = New XElement("origin", CStr(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & CStr(MathFunctions.RadDeg(Projection.LatOrigin)))
+                Dim long01 = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
                 long01.SetAttributeValue("unit", "deg")
                 projectionElement02.Add(long01)
-                projectionElement02.Add(New XElement("scalefactor", CStr(Projection.OriginScale)))
-                projectionElement02.Add(New XElement("falsecoords", CStr(Projection.FalseEasting) & "," & CStr(Projection.FalseNorthing)))
+                projectionElement02.Add(New XElement("scalefactor", NumberText(Projection.OriginScale)))
+                projectionElement02.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
 
             Case "LCC2"
 
                 projectionElement02.SetAttributeValue("method", "LCC2")
-                Dim long01 = New XElement("origin", CStr(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & CStr(MathFunctions.RadDeg(Projection.LatOrigin)))
+                Dim long01 = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
                 long01.SetAttributeValue("unit", "deg")
                 projectionElement02.Add(long01)
-                Dim long02 = New XElement("stdparallel", CStr(MathFunctions.RadDeg(Projection.FirstParallel)) & "," & CStr(MathFunctions.RadDeg(Projection.SecondParallel)))
+                Dim long02 = New XElement("stdparallel", NumberText(MathFunctions.RadDeg(Projection.FirstParallel)) & "," & NumberText(MathFunctions.RadDeg(Projection.SecondParallel)))
                 long02.SetAttributeValue("unit", "deg")
                 projectionElement02.Add(long02)
-                projectionElement02.Add(New XElement("falsecoords", CStr(Projection.FalseEasting) & "," & CStr(Projection.FalseNorthing)))
+                projectionElement02.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
 
             ' Any other method is saved as UTM zone 31 north, whatever the projection held.
             Case Else
@@ -644,26 +656,26 @@ Public Module CrsFiles
         ' Rotations are saved in arc seconds, and the loader divides by 3600 before converting to
         ' radians.
         rotationElement.SetAttributeValue("unit", "sec")
-        rotationElement.Value = CStr(ConversionParam.RotationXsec) & "," & CStr(ConversionParam.RotationYsec) & "," & CStr(ConversionParam.RotationZsec)
+        rotationElement.Value = NumberText(ConversionParam.RotationXsec) & "," & NumberText(ConversionParam.RotationYsec) & "," & NumberText(ConversionParam.RotationZsec)
 
         ' Only these ShortMethod values write rotation, scale and reference point. Any other value
         ' writes just the shift, which the loader then reads as zero.
         Select Case ConversionParam.ShortMethod
             Case "GC3p"  'shift or pure Geocentric
-                conversionElement.Add(New XElement("shift", CStr(ConversionParam.DeltaX) & "," & CStr(ConversionParam.DeltaY) & "," & CStr(ConversionParam.DeltaZ)))
+                conversionElement.Add(New XElement("shift", NumberText(ConversionParam.DeltaX) & "," & NumberText(ConversionParam.DeltaY) & "," & NumberText(ConversionParam.DeltaZ)))
             Case "PV7p", "CF7p"
                 'position vector or coordinate frame
-                conversionElement.Add(New XElement("shift", CStr(ConversionParam.DeltaX) & "," & CStr(ConversionParam.DeltaY) & "," & CStr(ConversionParam.DeltaZ)))
+                conversionElement.Add(New XElement("shift", NumberText(ConversionParam.DeltaX) & "," & NumberText(ConversionParam.DeltaY) & "," & NumberText(ConversionParam.DeltaZ)))
                 conversionElement.Add(rotationElement)
-                conversionElement.Add(New XElement("scalefactor", CStr(ConversionParam.ScaleFactorPPM)))
+                conversionElement.Add(New XElement("scalefactor", NumberText(ConversionParam.ScaleFactorPPM)))
             Case "MB10p"
                 'Molodensky-Badekas or Transformation by Grid Interpolation
-                conversionElement.Add(New XElement("shift", CStr(ConversionParam.DeltaX) & "," & CStr(ConversionParam.DeltaY) & "," & CStr(ConversionParam.DeltaZ)))
+                conversionElement.Add(New XElement("shift", NumberText(ConversionParam.DeltaX) & "," & NumberText(ConversionParam.DeltaY) & "," & NumberText(ConversionParam.DeltaZ)))
                 conversionElement.Add(rotationElement)
-                conversionElement.Add(New XElement("scalefactor", CStr(ConversionParam.ScaleFactorPPM)))
-                conversionElement.Add(New XElement("referencepoint", CStr(ConversionParam.RotationPointX) & "," & CStr(ConversionParam.RotationPointY) & "," & CStr(ConversionParam.RotationPointZ)))
+                conversionElement.Add(New XElement("scalefactor", NumberText(ConversionParam.ScaleFactorPPM)))
+                conversionElement.Add(New XElement("referencepoint", NumberText(ConversionParam.RotationPointX) & "," & NumberText(ConversionParam.RotationPointY) & "," & NumberText(ConversionParam.RotationPointZ)))
             Case Else
-                conversionElement.Add(New XElement("shift", CStr(ConversionParam.DeltaX) & "," & CStr(ConversionParam.DeltaY) & "," & CStr(ConversionParam.DeltaZ)))
+                conversionElement.Add(New XElement("shift", NumberText(ConversionParam.DeltaX) & "," & NumberText(ConversionParam.DeltaY) & "," & NumberText(ConversionParam.DeltaZ)))
 
         End Select
 
@@ -762,23 +774,23 @@ Public Module CrsFiles
                 ' A keyword close to the end of the list with fewer following tokens than it reads
                 ' raises IndexOutOfRangeException.
                 datumEpsg = data(i + 1)
-                majoraxis = CDbl(data(i + 2))
-                invflat = CDbl(data(i + 3))
+                majoraxis = NumberValue(data(i + 2))
+                invflat = NumberValue(data(i + 3))
                 i += 3
             ElseIf (data(i) = "DATUM") Then
                 datumname = data(i + 1)
                 i += 1
             ElseIf (data(i) = "TOWGS84") Then
                 'datum transformation parameters 
-                delX = CDbl(data(i + 1))
-                delY = CDbl(data(i + 2))
-                delZ = CDbl(data(i + 3))
+                delX = NumberValue(data(i + 1))
+                delY = NumberValue(data(i + 2))
+                delZ = NumberValue(data(i + 3))
                 ' TOWGS84 rotations are in arc seconds. For example, 1.5 becomes 1.5 / 3600 =
                 ' 0.000416667 degrees and then about 7.27e-6 radians.
-                rotX = MathFunctions.DegRad(CDbl(data(i + 4)) / 3600.0)
-                rotY = MathFunctions.DegRad(CDbl(data(i + 5)) / 3600.0)
-                rotZ = MathFunctions.DegRad(CDbl(data(i + 6)) / 3600.0)
-                ppm = CDbl(data(i + 7))
+                rotX = MathFunctions.DegRad(NumberValue(data(i + 4)) / 3600.0)
+                rotY = MathFunctions.DegRad(NumberValue(data(i + 5)) / 3600.0)
+                rotZ = MathFunctions.DegRad(NumberValue(data(i + 6)) / 3600.0)
+                ppm = NumberValue(data(i + 7))
                 i += 7
             ElseIf (data(i) = "PROJECTION") Then
                 ' LCase plus both spellings accepts "Transverse_Mercator" and "transverse
@@ -803,19 +815,19 @@ Public Module CrsFiles
                 ' Unrecognised parameter names are ignored but still consume their name and value
                 ' tokens.
                 If (Temp2 = "central_meridian") Then
-                    centrallong = MathFunctions.DegRad(CDbl(data(i + 2)))
+                    centrallong = MathFunctions.DegRad(NumberValue(data(i + 2)))
                 ElseIf (Temp2 = "scale_factor") Then
-                    scale = CDbl(data(i + 2))
+                    scale = NumberValue(data(i + 2))
                 ElseIf (Temp2 = "standard_parallel_1") Then
-                    firstparallel = MathFunctions.DegRad(CDbl(data(i + 2)))
+                    firstparallel = MathFunctions.DegRad(NumberValue(data(i + 2)))
                 ElseIf (Temp2 = "standard_parallel_2") Then
-                    secondparallel = MathFunctions.DegRad(CDbl(data(i + 2)))
+                    secondparallel = MathFunctions.DegRad(NumberValue(data(i + 2)))
                 ElseIf (Temp2 = "latitude_of_origin") Then
-                    latorig = MathFunctions.DegRad(CDbl(data(i + 2)))
+                    latorig = MathFunctions.DegRad(NumberValue(data(i + 2)))
                 ElseIf (Temp2 = "false_easting") Then
-                    falseeast = CDbl(data(i + 2))
+                    falseeast = NumberValue(data(i + 2))
                 ElseIf (Temp2 = "false_northing") Then
-                    falsenorth = CDbl(data(i + 2))
+                    falsenorth = NumberValue(data(i + 2))
                 End If
 
                 i += 2
@@ -845,7 +857,9 @@ Public Module CrsFiles
 
         'convert to Projection structure 
         proj = projmethod
-        If proj = "TMerc" Then
+        If proj = "UTM" Then
+            Projection = ProjectionParam.SetUTM(utmzone, northhemis)
+        ElseIf proj = "TMerc" Then
             ' All angles are in radians by this point.
             Projection = ProjectionParam.SetTMerc(latorig, centrallong, scale, falseeast, falsenorth, projcs)
         ElseIf proj = "Merc" Then
@@ -885,8 +899,8 @@ Public Module CrsFiles
         S = S & "DATUM["""
         S = S & ConversionParam.DatumName & ""","
         S = S & "SPHEROID[""" & Ellipsoid.Name & ""","
-        S = S & Ellipsoid.SemiMayorAxis & ","
-        S = S & Ellipsoid.InvFlattening
+        S = S & NumberText(Ellipsoid.SemiMayorAxis) & ","
+        S = S & NumberText(Ellipsoid.InvFlattening)
 
         ' ID 9999 marks an ellipsoid with no EPSG code, so no AUTHORITY entry is written for it.
         If Ellipsoid.ID = 9999 Then
@@ -903,14 +917,16 @@ Public Module CrsFiles
             'these datums have no 7 parameters and cannot be defined through WKT.
 
             S = S & ",TOWGS84["
-            S = S & ConversionParam.DeltaX & ","        'delX
-            S = S & ConversionParam.DeltaY & ","        'delY
-            S = S & ConversionParam.DeltaZ & ","        'delZ
+            S = S & NumberText(ConversionParam.DeltaX) & ","        'delX
+            S = S & NumberText(ConversionParam.DeltaY) & ","        'delY
+            S = S & NumberText(ConversionParam.DeltaZ) & ","        'delZ
             ' Rotations are written in arc seconds, matching the division by 3600 in LoadEsriPrj.
-            S = S & ConversionParam.RotationXsec & ","  'rotX
-            S = S & ConversionParam.RotationYsec & ","  'rotY
-            S = S & ConversionParam.RotationZsec & ","  'rotZ
-            S = S & ConversionParam.ScaleFactorPPM & "]],"
+            ' TOWGS84 holds position vector rotations, so a coordinate frame rotation changes sign.
+            Dim RotSign As Double = If(ConversionParam.Method = "CF7p", -1.0, 1.0)
+            S = S & NumberText(RotSign * ConversionParam.RotationXsec) & ","  'rotX
+            S = S & NumberText(RotSign * ConversionParam.RotationYsec) & ","  'rotY
+            S = S & NumberText(RotSign * ConversionParam.RotationZsec) & ","  'rotZ
+            S = S & NumberText(ConversionParam.ScaleFactorPPM) & "]],"
 
         Else
             'ESRI datum with grid transformation: geocentric parameters are set equal to zero!
@@ -930,39 +946,39 @@ Public Module CrsFiles
                 ' UTM is written as Transverse_Mercator with explicit parameters, so it reloads as
                 ' TMerc, not as a UTM zone.
                 S = S & "PROJECTION[""Transverse_Mercator""],"
-                S = S & "PARAMETER[""false_easting""," & Projection.FalseEasting & "],"
-                S = S & "PARAMETER[""false_northing""," & Projection.FalseNorthing & "],"
-                S = S & "PARAMETER[""central_meridian""," & MathFunctions.RadDeg(Projection.LongOrigin) & "],"
-                S = S & "PARAMETER[""scale_factor""," & Projection.OriginScale & "],"
-                S = S & "PARAMETER[""latitude_of_origin""," & MathFunctions.RadDeg(Projection.LatOrigin) & "],"
+                S = S & "PARAMETER[""false_easting""," & NumberText(Projection.FalseEasting) & "],"
+                S = S & "PARAMETER[""false_northing""," & NumberText(Projection.FalseNorthing) & "],"
+                S = S & "PARAMETER[""central_meridian""," & NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "],"
+                S = S & "PARAMETER[""scale_factor""," & NumberText(Projection.OriginScale) & "],"
+                S = S & "PARAMETER[""latitude_of_origin""," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)) & "],"
 
             Case "Merc"
 
                 S = S & "PROJECTION[""Mercator""],"
-                S = S & "PARAMETER[""false_easting""," & Projection.FalseEasting & "],"
-                S = S & "PARAMETER[""false_northing""," & Projection.FalseNorthing & "],"
-                S = S & "PARAMETER[""central_meridian""," & MathFunctions.RadDeg(Projection.LongOrigin) & "],"
-                S = S & "PARAMETER[""scale_factor""," & Projection.OriginScale & "],"
+                S = S & "PARAMETER[""false_easting""," & NumberText(Projection.FalseEasting) & "],"
+                S = S & "PARAMETER[""false_northing""," & NumberText(Projection.FalseNorthing) & "],"
+                S = S & "PARAMETER[""central_meridian""," & NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "],"
+                S = S & "PARAMETER[""scale_factor""," & NumberText(Projection.OriginScale) & "],"
 
             Case "LCC1"
 
                 S = S & "PROJECTION[""Lambert_Conformal_Conic""],"
-                S = S & "PARAMETER[""false_easting""," & Projection.FalseEasting & "],"
-                S = S & "PARAMETER[""false_northing""," & Projection.FalseNorthing & "],"
-                S = S & "PARAMETER[""central_meridian""," & MathFunctions.RadDeg(Projection.LongOrigin) & "],"
-                S = S & "PARAMETER[""standard_parallel_1""," & MathFunctions.RadDeg(Projection.FirstParallel) & "],"
-                S = S & "PARAMETER[""scale_factor""," & Projection.OriginScale & "],"
-                S = S & "PARAMETER[""latitude_of_origin""," & MathFunctions.RadDeg(Projection.LatOrigin) & "],"
+                S = S & "PARAMETER[""false_easting""," & NumberText(Projection.FalseEasting) & "],"
+                S = S & "PARAMETER[""false_northing""," & NumberText(Projection.FalseNorthing) & "],"
+                S = S & "PARAMETER[""central_meridian""," & NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "],"
+                S = S & "PARAMETER[""standard_parallel_1""," & NumberText(MathFunctions.RadDeg(Projection.FirstParallel)) & "],"
+                S = S & "PARAMETER[""scale_factor""," & NumberText(Projection.OriginScale) & "],"
+                S = S & "PARAMETER[""latitude_of_origin""," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)) & "],"
 
             Case "LCC2"
 
                 S = S & "PROJECTION[""Lambert_Conformal_Conic""],"
-                S = S & "PARAMETER[""false_easting""," & Projection.FalseEasting & "],"
-                S = S & "PARAMETER[""false_northing""," & Projection.FalseNorthing & "],"
-                S = S & "PARAMETER[""central_meridian""," & MathFunctions.RadDeg(Projection.LongOrigin) & "],"
-                S = S & "PARAMETER[""standard_parallel_1""," & MathFunctions.RadDeg(Projection.FirstParallel) & "],"
-                S = S & "PARAMETER[""standard_parallel_2""," & MathFunctions.RadDeg(Projection.SecondParallel) & "],"
-                S = S & "PARAMETER[""latitude_of_origin""," & MathFunctions.RadDeg(Projection.LatOrigin) & "],"
+                S = S & "PARAMETER[""false_easting""," & NumberText(Projection.FalseEasting) & "],"
+                S = S & "PARAMETER[""false_northing""," & NumberText(Projection.FalseNorthing) & "],"
+                S = S & "PARAMETER[""central_meridian""," & NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "],"
+                S = S & "PARAMETER[""standard_parallel_1""," & NumberText(MathFunctions.RadDeg(Projection.FirstParallel)) & "],"
+                S = S & "PARAMETER[""standard_parallel_2""," & NumberText(MathFunctions.RadDeg(Projection.SecondParallel)) & "],"
+                S = S & "PARAMETER[""latitude_of_origin""," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)) & "],"
 
         End Select
 

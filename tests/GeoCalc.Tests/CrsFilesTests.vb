@@ -91,10 +91,12 @@ Public Class CrsFilesTests
     <Fact>
     Public Sub EsriPrjCarriesProjectionsAndSevenParameterShift()
         ' UTM comes back as its Transverse Mercator, a 3-parameter shift as a position vector
-        ' without rotation, and Molodensky-Badekas as no shift
+        ' without rotation, a coordinate frame rotation as the position vector with the opposite
+        ' rotations, and Molodensky-Badekas as no shift
         Dim Methods() As String = {"TMerc", "TMerc", "Merc", "LCC1", "LCC2"}
-        Dim Carried() As ConversionParameters = {Shifts(0), Shifts(1), Shifts(3), Shifts(1), Shifts(0)}
-        Dim Expected() As ConversionParameters = {Shifts(0), Shifts(1), ConversionParameters.SetConversion(0, 0, 0, "La Canoa"), Shifts(1), Shifts(0)}
+        Dim Carried() As ConversionParameters = {Shifts(0), Shifts(1), Shifts(3), Shifts(2), Shifts(0)}
+        Dim Expected() As ConversionParameters = {Shifts(0), Shifts(1), ConversionParameters.SetConversion(0, 0, 0, "La Canoa"), _
+            ConversionParameters.SetConversion(-89.5, -93.8, -123.1, 0, 0, 0.156 * Sec, 1.2, True, "ED50"), Shifts(0)}
         For i As Integer = 0 To Projections.Length - 1
             Dim FileName As String = TempFile("Source.prj")
             Assert.True(CrsFiles.SaveEsriPrj(FileName, New Ellipsoid(7001), Projections(i), Carried(i)))
@@ -105,6 +107,18 @@ Public Class CrsFilesTests
             AssertSameProjection(Projections(i), Proj, Methods(i))
             AssertSameShift(Expected(i), Conv, "PV7p")
         Next
+    End Sub
+
+    <Fact>
+    Public Sub CrsxAndPrjFilesReadBackUnderACommaCulture()
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            CrsxFileCarriesEveryProjectionAndShift()
+            EsriPrjCarriesProjectionsAndSevenParameterShift()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
     End Sub
 
     <Fact>
