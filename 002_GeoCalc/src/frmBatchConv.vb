@@ -113,7 +113,8 @@ Public Class frmBatchConv
         CbTgtMetricOrder.SelectedIndex = 0
         CbTgtGeoOrder.SelectedIndex = 0
 
-        BtConvert.Enabled = True
+        ' The buttons that read the input file are enabled once one is chosen.
+        BtConvert.Enabled = False : btSelOut.Enabled = False : BtUpdate.Enabled = False
 
         CkInPrjCoords.Checked = RptFmt.HasSourceMetric
         CkInGeoCoords.Checked = RptFmt.HasSourceGeographic
@@ -194,12 +195,10 @@ Public Class frmBatchConv
         SrcCol(0) = CbEastCol.SelectedIndex
         SrcCol(1) = CbNorthCol.SelectedIndex
         SrcCol(2) = CbElevCol.SelectedIndex
-        ' CbElevCol item 0 is "N.A.", so a selection k refers to column k-1. A result of 0 is what
-        ' ParseInput and the output blocks treat as no elevation.
+        ' CbElevCol item 0 is "N.A.", so a selection k refers to column k-1, which ParseInput
+        ' reads. A result of 0 is what ParseInput and the output blocks treat as no elevation.
         If SrcCol(2) <= 0 Then
             SrcCol(2) = 0
-        Else
-            SrcCol(2) -= 1
         End If
 
         If SrcIsGeo Then
@@ -323,8 +322,6 @@ Public Class frmBatchConv
         ' Same elevation mapping as in btTestParse_Click.
         If SrcCol(2) <= 0 Then
             SrcCol(2) = 0
-        Else
-            SrcCol(2) -= 1
         End If
 
         ' False opens the file for overwrite, so an existing file at this path is replaced.
@@ -335,18 +332,20 @@ Public Class frmBatchConv
                 'write header
                 sw.WriteLine(CompileInformations(SrcEllips, SrcProj, SrcShift, TgtEllips, TgtProj, TgtShift))
 
-                Dim OutLine As String = CompileFirstRow(RptFmt, SrcValSep)
+                Dim OutLine As String = CompileFirstRow(RptFmt, SrcValSep, SrcCol(2) <> 0)
                 If NumHeaderRows.Value = 0 Then
-                    OutLine = CompileFirstRow(RptFmt, SrcValSep)
+                    ' With no header row the titles still follow one empty field for each input
+                    ' column, as the coordinates follow the input fields in the data rows.
+                    OutLine = StrDup(MaxCount, SrcValSep) & CompileFirstRow(RptFmt, SrcValSep, SrcCol(2) <> 0)
                 ElseIf NumHeaderRows.Value = 1 Then
                     ' The original header keeps its fields, and the new titles follow after one
                     ' more separator, in the same way data rows are extended below.
-                    OutLine = sr.ReadLine & SrcValSep & CompileFirstRow(RptFmt, SrcValSep)
+                    OutLine = sr.ReadLine & SrcValSep & CompileFirstRow(RptFmt, SrcValSep, SrcCol(2) <> 0)
                 Else
                     For c As Integer = 0 To CInt(NumHeaderRows.Value) - 2
                         sw.WriteLine(sr.ReadLine)
                     Next
-                    OutLine = sr.ReadLine & SrcValSep & CompileFirstRow(RptFmt, SrcValSep)
+                    OutLine = sr.ReadLine & SrcValSep & CompileFirstRow(RptFmt, SrcValSep, SrcCol(2) <> 0)
                 End If
                 sw.WriteLine(OutLine)
 
@@ -499,6 +498,7 @@ Public Class frmBatchConv
             '------------------------------------
             SourceFile = InFile.FileName
             LblInFile.Text = SourceFile
+            BtConvert.Enabled = True : btSelOut.Enabled = True : BtUpdate.Enabled = True
             '------------------------------------
 
             '-------------
@@ -807,9 +807,9 @@ Public Class frmBatchConv
 
     ''' <summary>
     ''' Builds the title row for the appended coordinate columns in the order and axis order given
-    ''' by RepFormat.
+    ''' by RepFormat, with an elevation title in each block when the rows carry elevations.
     ''' </summary>
-    Private Function CompileFirstRow(ByVal RepFormat As ReportFormat, ByVal FieldSep As String) As String
+    Private Function CompileFirstRow(ByVal RepFormat As ReportFormat, ByVal FieldSep As String, ByVal HasElevation As Boolean) As String
         '--------------------------------------
         Dim FirstRow As String = ""
         '--------------------------------------
@@ -819,6 +819,7 @@ Public Class frmBatchConv
             Else
                 FirstRow = FirstRow + "Source Northing" + FieldSep + "Source Easting" + FieldSep
             End If
+            If HasElevation Then FirstRow = FirstRow + "Source Elevation" + FieldSep
         End If
         If RepFormat.HasSourceGeographic Then
             If RepFormat.IsSourceLongitudeFirst Then
@@ -826,6 +827,7 @@ Public Class frmBatchConv
             Else
                 FirstRow = FirstRow + "Source Latitude" + FieldSep + "Source Longitude" + FieldSep
             End If
+            If HasElevation Then FirstRow = FirstRow + "Source Elevation" + FieldSep
         End If
         If RepFormat.HasTargetMetric Then
             If RepFormat.IsTargetLongitudeFirst Then
@@ -833,6 +835,7 @@ Public Class frmBatchConv
             Else
                 FirstRow = FirstRow + "Target Latitude" + FieldSep + "Target Longitude" + FieldSep
             End If
+            If HasElevation Then FirstRow = FirstRow + "Target Elevation" + FieldSep
         End If
         If RepFormat.HasTargetGeographic Then
             If RepFormat.IsTargetEastFirst Then
@@ -840,6 +843,7 @@ Public Class frmBatchConv
             Else
                 FirstRow = FirstRow + "Target Northing" + FieldSep + "Target Easting" + FieldSep
             End If
+            If HasElevation Then FirstRow = FirstRow + "Target Elevation" + FieldSep
         End If
 
         ' Each title is followed by FieldSep, so the last character is cut off. This relies on
@@ -870,16 +874,15 @@ Public Class frmBatchConv
 
     Public Function ParseInput(ByVal StrArray() As String, ByVal Xcol As Integer, ByVal Ycol As Integer, ByVal Zcol As Integer, ByVal AngleFormat As DmsFormat, ByVal AngleSign As DmsSign) As Point3D
 
-        ' Xcol and Ycol must be valid indices into StrArray. These reads sit outside the Try, so a
-        ' row with too few fields raises IndexOutOfRangeException to the caller.
-        Dim Xi As String = StrArray(Xcol)
-        Dim Yi As String = StrArray(Ycol)
-        ' A Zcol of 0 means no elevation column and gives an elevation of 0.
-        Dim Zi As String = If(Zcol = 0, "0", StrArray(Zcol))
-
         Dim Crd As Point3D
 
         Try
+            ' A row with too few fields, a blank line included, fails here like a bad value.
+            Dim Xi As String = StrArray(Xcol)
+            Dim Yi As String = StrArray(Ycol)
+            ' A Zcol of 0 means no elevation column and gives an elevation of 0; Zcol k reads
+            ' field k-1.
+            Dim Zi As String = If(Zcol = 0, "0", StrArray(Zcol - 1))
             Crd.X = DmsParse(Xi, AngleFormat, AngleSign, True)
             Crd.Y = DmsParse(Yi, AngleFormat, AngleSign, True)
             ' Zi goes through VB's implicit string-to-Double conversion, which follows the current
@@ -901,13 +904,12 @@ Public Class frmBatchConv
 
     Public Function ParseInput(ByVal StrArray() As String, ByVal Xcol As Integer, ByVal Ycol As Integer, ByVal Zcol As Integer, ByVal MetricFormat As MetricSign) As Point3D
 
-        Dim Xi As String = StrArray(Xcol)
-        Dim Yi As String = StrArray(Ycol)
-        Dim Zi As String = If(Zcol = 0, "0.0", StrArray(Zcol))
-
         Dim Crd As Point3D
 
         Try
+            Dim Xi As String = StrArray(Xcol)
+            Dim Yi As String = StrArray(Ycol)
+            Dim Zi As String = If(Zcol = 0, "0.0", StrArray(Zcol - 1))
             Crd.X = MetricParse(Xi, MetricFormat)
             Crd.Y = MetricParse(Yi, MetricFormat)
             Crd.Z = Zi
@@ -938,16 +940,18 @@ Public Class frmBatchConv
         Dim Ext As String
         Dim rec As String = Microsoft.VisualBasic.Right(LblInFile.Text, Len(LblInFile.Text) - Dix)
         Dit = InStrRev(rec, ".")
-        Ext = Microsoft.VisualBasic.Right(rec, Len(rec) - Dit)
+        ' Ext keeps its dot; a name without one has no extension.
+        If Dit = 0 Then Dit = Len(rec) + 1
+        Ext = Mid(rec, Dit)
         rec = Microsoft.VisualBasic.Left(rec, Dit - 1)
 
-        OutPath = dir + "GeoConv_" + rec + "." + Ext
+        OutPath = dir + "GeoConv_" + rec + Ext
 
         ' If that file exists, a counter starting at 1 is added: GeoConv_pts_1.txt, then _2, and
         ' so on until a free name is found.
         If File.Exists(OutPath) Then
             Do
-                OutPath = dir + "GeoConv_" + rec + "_" + CStr(Inc) + "." + Ext
+                OutPath = dir + "GeoConv_" + rec + "_" + CStr(Inc) + Ext
                 Inc += 1
             Loop Until Not File.Exists(OutPath)
         End If

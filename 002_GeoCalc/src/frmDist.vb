@@ -164,14 +164,14 @@ Public Class frmDist
         TbLon1.Text = FormatDMS(P1geo.X, F1, S1, decPlaces1, False)
         TbLat1.Text = FormatDMS(P1geo.Y, F1, S1, decPlaces1, True)
         TbElev1g.Text = Format(P1geo.Z, "0.000")
-        TbEast1.Text = Format(Math.Abs(P1prj.X), "0.000") : TbNorth1.Text = Format(Math.Abs(P1prj.Y), "0.000")
+        TbEast1.Text = Format(P1prj.X, "0.000") : TbNorth1.Text = Format(P1prj.Y, "0.000")
         TbElev1p.Text = Format(P1prj.Z, "0.000")
 
         ' End point
         TbLon2.Text = FormatDMS(P2geo.X, F2, S2, decPlaces2, False)
         TbLat2.Text = FormatDMS(P2geo.Y, F2, S2, decPlaces2, True)
         TbElev2g.Text = Format(P2geo.Z, "0.000")
-        TbEast2.Text = Format(Math.Abs(P2prj.X), "0.000") : TbNorth2.Text = Format(Math.Abs(P2prj.Y), "0.000")
+        TbEast2.Text = Format(P2prj.X, "0.000") : TbNorth2.Text = Format(P2prj.Y, "0.000")
         TbElev2p.Text = Format(P2prj.Z, "0.000")
 
         Return True
@@ -254,10 +254,15 @@ Public Class frmDist
         S = CbAngSign1.SelectedIndex
 
         Dim dms As Double
-        ' Longitude
-        dms = DmsParse(TbLon1.Text, F, S, True) : P1geo.X = dms : TbLon1.Text = FormatDMS(dms, F, S, decPlaces, False)
-        ' Latitude
-        dms = DmsParse(TbLat1.Text, F, S, True) : P1geo.Y = dms : TbLat1.Text = FormatDMS(dms, F, S, decPlaces, True)
+        ' Text that is no angle, an empty box included, is rejected: UpdateFields below writes the
+        ' stored value back.
+        Try
+            ' Longitude
+            dms = DmsParse(TbLon1.Text, F, S, True) : P1geo.X = dms : TbLon1.Text = FormatDMS(dms, F, S, decPlaces, False)
+            ' Latitude
+            dms = DmsParse(TbLat1.Text, F, S, True) : P1geo.Y = dms : TbLat1.Text = FormatDMS(dms, F, S, decPlaces, True)
+        Catch ex As FormatException
+        End Try
         ' Ellipsoidal Height
         Dim dbl As Double
         ' If the height text does not parse, the previous height is kept.
@@ -285,10 +290,13 @@ Public Class frmDist
         S = CbAngSign2.SelectedIndex
 
         Dim dms As Double
-        ' Longitude
-        dms = DmsParse(TbLon2.Text, F, S, True) : P2geo.X = dms : TbLon2.Text = FormatDMS(dms, F, S, decPlaces, False)
-        ' Latitude
-        dms = DmsParse(TbLat2.Text, F, S, True) : P2geo.Y = dms : TbLat2.Text = FormatDMS(dms, F, S, decPlaces, True)
+        Try
+            ' Longitude
+            dms = DmsParse(TbLon2.Text, F, S, True) : P2geo.X = dms : TbLon2.Text = FormatDMS(dms, F, S, decPlaces, False)
+            ' Latitude
+            dms = DmsParse(TbLat2.Text, F, S, True) : P2geo.Y = dms : TbLat2.Text = FormatDMS(dms, F, S, decPlaces, True)
+        Catch ex As FormatException
+        End Try
         ' Ellipsoidal Height
         Dim dbl As Double
         If Double.TryParse(TbElev2g.Text, dbl) Then P2geo.Z = dbl

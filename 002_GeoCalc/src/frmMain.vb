@@ -209,16 +209,22 @@ Public Class frmMain
         'called when a geographic coordinate is changed
 
         'read the source geographic coordinates
-        SourceGeoPoint.X = Formattings.DmsParse(tbSGeoLon.Text, SrcFormat, SrcSign, True)
-        'write again in tables correctly formatted
-        tbSGeoLon.Text = Formattings.FormatDMS(SourceGeoPoint.X, SrcFormat, SrcSign, SrcAngDec, False)
-        SourceGeoPoint.Y = Formattings.DmsParse(tbSGeoLat.Text, SrcFormat, SrcSign, True)
-        ' Writing the text back right after parsing puts it in the chosen format and sign style,
-        ' so the box shows what was stored.
-        tbSGeoLat.Text = Formattings.FormatDMS(SourceGeoPoint.Y, SrcFormat, SrcSign, SrcAngDec, True)
-        ' CDbl parses with the current culture's decimal separator. It throws on empty or
-        ' non-numeric text, and nothing in this handler catches that.
-        SourceGeoPoint.Z = CDbl(tbSGelev.Text)
+        ' Text that is no angle, an empty box included, is rejected: the point keeps its value and
+        ' UpdateFields below writes it back.
+        Try
+            SourceGeoPoint.X = Formattings.DmsParse(tbSGeoLon.Text, SrcFormat, SrcSign, True)
+            'write again in tables correctly formatted
+            tbSGeoLon.Text = Formattings.FormatDMS(SourceGeoPoint.X, SrcFormat, SrcSign, SrcAngDec, False)
+            SourceGeoPoint.Y = Formattings.DmsParse(tbSGeoLat.Text, SrcFormat, SrcSign, True)
+            ' Writing the text back right after parsing puts it in the chosen format and sign style,
+            ' so the box shows what was stored.
+            tbSGeoLat.Text = Formattings.FormatDMS(SourceGeoPoint.Y, SrcFormat, SrcSign, SrcAngDec, True)
+        Catch ex As FormatException
+        End Try
+        ' The height is read with the current culture's decimal separator. If its text does not
+        ' parse, the previous height is kept.
+        Dim dbl As Double
+        If Double.TryParse(tbSGelev.Text, dbl) Then SourceGeoPoint.Z = dbl
 
         ' True marks the geographic point as the input. The returned WGS 84 geocentric point feeds
         ' the target update.
@@ -239,11 +245,12 @@ Public Class frmMain
         'called when a projected coordinate is changed
 
         'read the source projected coordinates
-        SourcePrjPoint.X = CDbl(tbSPrjLon.Text)
-        ' Same CDbl rules as the elevation box: current-culture parsing, and an exception on empty
-        ' or non-numeric text.
-        SourcePrjPoint.Y = CDbl(tbSPrjLat.Text)
-        SourcePrjPoint.Z = CDbl(tbSPelev.Text)
+        ' Same rules as the height box: current-culture parsing, and a box whose text does not
+        ' parse keeps its previous value.
+        Dim dbl As Double
+        If Double.TryParse(tbSPrjLon.Text, dbl) Then SourcePrjPoint.X = dbl
+        If Double.TryParse(tbSPrjLat.Text, dbl) Then SourcePrjPoint.Y = dbl
+        If Double.TryParse(tbSPelev.Text, dbl) Then SourcePrjPoint.Z = dbl
 
         ' False marks the projected point as the input, so the geographic and XYZ source points
         ' are the derived ones.

@@ -50,49 +50,52 @@ Public Class frmProjection
     ''' Each box commits when it loses focus, so typed text reaches ActiveProjParam only then. The
     ''' box-to-field mapping in each case must match the layout UpdateParam builds for the same
     ''' method; for example, box 1 is longitude for Mercator but latitude for the others. Text that
-    ''' cannot convert, including an empty box, raises InvalidCastException.
+    ''' cannot convert, including an empty box, is rejected: the redraw puts the stored value back.
     ''' </summary>
     Private Sub tbParam_LostFocus(sender As Object, e As System.EventArgs) Handles tbParam1.LostFocus, tbParam2.LostFocus, _
             tbParam3.LostFocus, tbParam4.LostFocus, tbParam5.LostFocus, tbParam6.LostFocus, tbParam7.LostFocus
-        Select Case Me.cbProjMethod.SelectedIndex
-            Case 0
-                ActiveProjParam.Method = "Merc"
-                ' Angles are typed in degrees and stored in radians.
-                ActiveProjParam.LongOrigin = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.OriginScale = CType(tbParam2.Text, Double)
-                ActiveProjParam.FalseEasting = CType(tbParam3.Text, Double)
-                ActiveProjParam.FalseNorthing = CType(tbParam4.Text, Double)
-            Case 1
-                ActiveProjParam.Method = "TMerc"
-                ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
-                ActiveProjParam.OriginScale = CType(tbParam3.Text, Double)
-                ActiveProjParam.FalseEasting = CType(tbParam4.Text, Double)
-                ActiveProjParam.FalseNorthing = CType(tbParam5.Text, Double)
-            Case 2
-                ActiveProjParam.Method = "UTM"
-                ' Only an exact upper-case "N" sets the northern hemisphere; "n" or any other text
-                ' counts as south.
-                ActiveProjParam.UTMzone = CType(tbParam1.Text, Integer)
-                ActiveProjParam.IsNorthHemisphere = False
-                If tbParam2.Text = "N" Then ActiveProjParam.IsNorthHemisphere = True
-            Case 3
-                ActiveProjParam.Method = "LCC1"
-                ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
-                ActiveProjParam.OriginScale = CType(tbParam3.Text, Double)
-                ActiveProjParam.FalseEasting = CType(tbParam4.Text, Double)
-                ActiveProjParam.FalseNorthing = CType(tbParam5.Text, Double)
-            Case 4
-                ' LCC2 has no scale factor box, so OriginScale keeps whatever value it held before.
-                ActiveProjParam.Method = "LCC2"
-                ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
-                ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
-                ActiveProjParam.FirstParallel = DegRad(CType(tbParam3.Text, Double))
-                ActiveProjParam.SecondParallel = DegRad(CType(tbParam4.Text, Double))
-                ActiveProjParam.FalseEasting = CType(tbParam5.Text, Double)
-                ActiveProjParam.FalseNorthing = CType(tbParam6.Text, Double)
-        End Select
+        Try
+            Select Case Me.cbProjMethod.SelectedIndex
+                Case 0
+                    ActiveProjParam.Method = "Merc"
+                    ' Angles are typed in degrees and stored in radians.
+                    ActiveProjParam.LongOrigin = DegRad(CType(tbParam1.Text, Double))
+                    ActiveProjParam.OriginScale = CType(tbParam2.Text, Double)
+                    ActiveProjParam.FalseEasting = CType(tbParam3.Text, Double)
+                    ActiveProjParam.FalseNorthing = CType(tbParam4.Text, Double)
+                Case 1
+                    ActiveProjParam.Method = "TMerc"
+                    ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
+                    ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
+                    ActiveProjParam.OriginScale = CType(tbParam3.Text, Double)
+                    ActiveProjParam.FalseEasting = CType(tbParam4.Text, Double)
+                    ActiveProjParam.FalseNorthing = CType(tbParam5.Text, Double)
+                Case 2
+                    ActiveProjParam.Method = "UTM"
+                    ' Only an exact upper-case "N" sets the northern hemisphere; "n" or any other text
+                    ' counts as south.
+                    ActiveProjParam.UTMzone = CType(tbParam1.Text, Integer)
+                    ActiveProjParam.IsNorthHemisphere = False
+                    If tbParam2.Text = "N" Then ActiveProjParam.IsNorthHemisphere = True
+                Case 3
+                    ActiveProjParam.Method = "LCC1"
+                    ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
+                    ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
+                    ActiveProjParam.OriginScale = CType(tbParam3.Text, Double)
+                    ActiveProjParam.FalseEasting = CType(tbParam4.Text, Double)
+                    ActiveProjParam.FalseNorthing = CType(tbParam5.Text, Double)
+                Case 4
+                    ' LCC2 has no scale factor box, so OriginScale keeps whatever value it held before.
+                    ActiveProjParam.Method = "LCC2"
+                    ActiveProjParam.LatOrigin = DegRad(CType(tbParam1.Text, Double))
+                    ActiveProjParam.LongOrigin = DegRad(CType(tbParam2.Text, Double))
+                    ActiveProjParam.FirstParallel = DegRad(CType(tbParam3.Text, Double))
+                    ActiveProjParam.SecondParallel = DegRad(CType(tbParam4.Text, Double))
+                    ActiveProjParam.FalseEasting = CType(tbParam5.Text, Double)
+                    ActiveProjParam.FalseNorthing = CType(tbParam6.Text, Double)
+            End Select
+        Catch ex As InvalidCastException
+        End Try
         ' Redraws from the stored values so the text takes the fixed format, e.g. "0.9996" becomes
         ' "0.999600000".
         UpdateParam()
@@ -181,7 +184,7 @@ Public Class frmProjection
                 Me.lblParam2.Visible = True
                 Me.lblParam3.Visible = True
                 Me.lblParam4.Visible = True
-                Me.lblParam5.Visible = True
+                Me.lblParam5.Visible = False
                 Me.lblParam6.Visible = False
                 Me.lblParam7.Visible = False
                 Me.tbParam1.Text = Format(RadDeg(ActiveProjParam.LongOrigin), "00.000000")
@@ -195,7 +198,7 @@ Public Class frmProjection
                 Me.tbParam2.Enabled = True
                 Me.tbParam3.Enabled = True
                 Me.tbParam4.Enabled = True
-                Me.tbParam5.Enabled = True
+                Me.tbParam5.Enabled = False
                 Me.tbParam6.Enabled = False
                 Me.tbParam7.Enabled = False
             Case "LCC1"

@@ -26,6 +26,8 @@ Public Class BatchTests
         Using New DialogAnswer(Of Form)(Sub(Dlg) Dlg.Close(), "Load Coordinate File to convert...")
             Batch.Show()
         End Using
+        ' with the file dialog cancelled there is no file to convert
+        Assert.False(Batch.BtConvert.Enabled)
         Batch.SourceFile = InFile
         Batch.LblInFile.Text = InFile
         Assert.Equal(Path.Combine(Dir, "GeoConv_pts.txt"), Batch.lblOutFile.Text)
@@ -83,9 +85,9 @@ Public Class BatchTests
         Dim Title As Integer = Array.FindIndex(Out, Function(L) Not L.StartsWith("#"))
         Assert.Contains("#     Zone:       32", Out)
         Assert.Contains("#     Method:             PV7p", Out)
-        Assert.Equal("Name" & T & "Lon" & T & "Lat" & T & "H" & T & "Source Easting" & T & "Source Northing" & T & _
-                     "Source Longitude" & T & "Source Latitude" & T & "Target Longitude" & T & "Target Latitude" & T & _
-                     "Target Easting" & T & "Target Northing", Out(Title))
+        Assert.Equal("Name" & T & "Lon" & T & "Lat" & T & "H" & T & "Source Easting" & T & "Source Northing" & T & "Source Elevation" & T & _
+                     "Source Longitude" & T & "Source Latitude" & T & "Source Elevation" & T & "Target Longitude" & T & "Target Latitude" & T & _
+                     "Target Elevation" & T & "Target Easting" & T & "Target Northing" & T & "Target Elevation", Out(Title))
         Assert.Equal(Title + 4, Out.Length)
         Assert.Equal("P1" & T & "+11:06:35.9280" & T & "+46:07:44.5692" & T & "222" & T & _
                      Appended(Geo("+11:06:35.9280", "+46:07:44.5692", 222), T), Out(Title + 1))
@@ -98,7 +100,9 @@ Public Class BatchTests
 
     <Fact>
     Public Sub ProjectedFileWithCommasIsConverted()
-        Dim Batch As frmBatchConv = OpenBatch({"E,N", "662998.9936,5110549.7945", "500000,5000000", "700000.5,5200000.25"}, 0)
+        ' no header row, and a blank last line
+        Dim Batch As frmBatchConv = OpenBatch({"662998.9936,5110549.7945", "500000,5000000", "700000.5,5200000.25", ""}, 0)
+        Batch.NumHeaderRows.Value = 0
         Batch.CbInType.SelectedIndex = 1
         Batch.CbEastCol.SelectedIndex = 0 : Batch.CbNorthCol.SelectedIndex = 1
         RunHandler(Batch, "btTestParse_Click")
@@ -106,7 +110,8 @@ Public Class BatchTests
         Assert.Equal("N.A.", Batch.lblZparsed.Text)
         Dim Out() As String = Convert(Batch)
         Dim Title As Integer = Array.FindIndex(Out, Function(L) Not L.StartsWith("#"))
-        Assert.StartsWith("E,N,Source Easting,Source Northing,Source Longitude", Out(Title))
+        Assert.StartsWith(",,Source Easting,Source Northing,Source Longitude", Out(Title))
+        Assert.Equal(Title + 5, Out.Length)
         Dim Rows() As String = {"662998.9936,5110549.7945", "500000,5000000", "700000.5,5200000.25"}
         For i As Integer = 0 To 2
             Dim Prj As Point3D

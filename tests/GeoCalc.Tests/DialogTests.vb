@@ -69,6 +69,18 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub EmptyProjectionBoxKeepsItsValue()
+        Dim Dlg As New frmProjection(ProjectionParam.SetUTM(33, True))
+        Dlg.Show()
+        Dlg.cbProjMethod.SelectedIndex = 1
+        Dlg.tbParam4.Text = "100" : Dlg.tbParam5.Text = ""
+        RunHandler(Dlg, "tbParam_LostFocus")
+        Assert.Equal("100.000", Dlg.tbParam4.Text)
+        Assert.Equal("0.000", Dlg.tbParam5.Text)
+        Dlg.Close()
+    End Sub
+
+    <Fact>
     Public Sub ShiftChosenMovesWgs84PointAndCancelKeepsIt()
         Dim Main As frmMain = OpenMain()
         Dim SetPositionVector As Action(Of frmConvParam) = Sub(Dlg)

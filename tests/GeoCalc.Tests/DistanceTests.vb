@@ -46,6 +46,21 @@ Public Class DistanceTests
     End Sub
 
     <Fact>
+    Public Sub SouthOfTheGridOriginAndEmptyBoxesKeepThePoint()
+        Dim Dist As frmDist = OpenDistanceWindow(New Ellipsoid())
+        Dist.TbLat1.Text = "-00:30:00"
+        RunHandler(Dist, "TbGeo1_LostFocus")
+        Assert.StartsWith("-59226.", Dist.TbNorth1.Text)
+        ' the negative northing read back from its box stays south
+        RunHandler(Dist, "TbPrj1_LostFocus")
+        Assert.Equal("-00:30:00.0000", Dist.TbLat1.Text)
+        Dist.TbLon1.Text = ""
+        RunHandler(Dist, "TbGeo1_LostFocus")
+        Assert.Equal("+30:00:00.0000", Dist.TbLon1.Text)
+        Dist.Close()
+    End Sub
+
+    <Fact>
     Public Sub NearlyAntipodalPairEndsWithNaN()
         Dim Dist As frmDist = OpenDistanceWindow(New Ellipsoid())
         TypePoints(Dist, "+00:00:00", "+00:00:00", "+00:30:00", "+179:42:00")

@@ -19,4 +19,19 @@ Public Class MainWindowTests
         Main.Close()
     End Sub
 
+    <Fact>
+    Public Sub EmptyOrWrongTextKeepsTheSourcePoint()
+        Dim Main As New frmMain()
+        Main.Show()
+        Main.tbSGeoLat.Text = "north" : Main.tbSGelev.Text = ""
+        RunHandler(Main, "GeoCoords_LostFocus")
+        Assert.Equal("+46:07:44.5692", Main.tbSGeoLat.Text)
+        Assert.Equal("222.0000", Main.tbSGelev.Text)
+        Main.tbSPrjLon.Text = "" : Main.tbSPrjLat.Text = "5110649.7945"
+        RunHandler(Main, "PrjCoords_LostFocus")
+        Assert.Equal("662998.9936", Main.tbSPrjLon.Text)
+        Assert.Equal("5110649.7945", Main.tbSPrjLat.Text)
+        Main.Close()
+    End Sub
+
 End Class
