@@ -544,106 +544,106 @@ Public Module CrsFiles
         Const vers = "0.2"   'current version
 
         Dim xdoc As New XDocument
-        Dim grootElement As XElement
+        Dim rootElement As XElement
         Dim rotationElement As XElement
         Dim conversionElement As XElement
-        Dim datumElement As XElement
         Dim codeElement As XElement
-        Dim secondelement As XElement
-        Dim thirdelement As XElement
+        Dim flatteningElement As XElement
+        Dim nameElement As XElement
+        Dim axisElement As XElement
         Dim ellipsoidElement As New XElement("ellipsoid")
-        Dim projectionElement02 As New XElement("projection")
+        Dim projectionElement As New XElement("projection")
 
-        grootElement = New XElement("CRS")
-        grootElement.SetAttributeValue("version", vers)
+        rootElement = New XElement("CRS")
+        rootElement.SetAttributeValue("version", vers)
 
         'ellipsoid tags
 
-        datumElement = New XElement("code")
-        datumElement.Value = CStr(Ellipsoid.ID)
-        secondelement = New XElement("name")
-        secondelement.Value = Ellipsoid.Name
-        thirdelement = New XElement("semimajoraxis")
-        thirdelement.Value = NumberText(Ellipsoid.SemiMayorAxis)
-        codeElement = New XElement("inverseflattening")
-        codeElement.Value = NumberText(Ellipsoid.InvFlattening)
+        codeElement = New XElement("code")
+        codeElement.Value = CStr(Ellipsoid.ID)
+        nameElement = New XElement("name")
+        nameElement.Value = Ellipsoid.Name
+        axisElement = New XElement("semimajoraxis")
+        axisElement.Value = NumberText(Ellipsoid.SemiMayorAxis)
+        flatteningElement = New XElement("inverseflattening")
+        flatteningElement.Value = NumberText(Ellipsoid.InvFlattening)
 
-        ellipsoidElement.Add(datumElement)
-        ellipsoidElement.Add(secondelement)
-        ellipsoidElement.Add(thirdelement)
         ellipsoidElement.Add(codeElement)
+        ellipsoidElement.Add(nameElement)
+        ellipsoidElement.Add(axisElement)
+        ellipsoidElement.Add(flatteningElement)
 
-        grootElement.Add(ellipsoidElement)
+        rootElement.Add(ellipsoidElement)
 
         'projection tags - add projcs for geocoding
-        projectionElement02.Add(New XElement("projcs", Projection.Name))
+        projectionElement.Add(New XElement("projcs", Projection.Name))
 
         ' UCase makes this match case-insensitive, but the attribute is written in the exact
         ' casing the loaders expect.
         Select Case UCase(Projection.Method)
             Case "UTM"
 
-                projectionElement02.SetAttributeValue("method", "UTM")
-                projectionElement02.Add(New XElement("zone", CStr(Projection.UTMzone)))
-                projectionElement02.Add(New XElement("hemisphere", If(Projection.IsNorthHemisphere, "North", "South")))
+                projectionElement.SetAttributeValue("method", "UTM")
+                projectionElement.Add(New XElement("zone", CStr(Projection.UTMzone)))
+                projectionElement.Add(New XElement("hemisphere", If(Projection.IsNorthHemisphere, "North", "South")))
 
             Case "TMERC"
 
-                projectionElement02.SetAttributeValue("method", "TMerc")
+                projectionElement.SetAttributeValue("method", "TMerc")
                 ' Written as longitude then latitude in degrees with unit "deg", which LoadDatumX
                 ' converts back to radians.
-                Dim long00 = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
-                long00.SetAttributeValue("unit", "deg")
-                projectionElement02.Add(long00)
-                projectionElement02.Add(New XElement("scalefactor", NumberText(Projection.OriginScale)))
-                projectionElement02.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
+                Dim originElement = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
+                originElement.SetAttributeValue("unit", "deg")
+                projectionElement.Add(originElement)
+                projectionElement.Add(New XElement("scalefactor", NumberText(Projection.OriginScale)))
+                projectionElement.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
 
             Case "MERC"
 
-                projectionElement02.SetAttributeValue("method", "Merc")
-                Dim long03 = New XElement("origin")
-                long03.SetAttributeValue("unit", "deg")
-                long03.Value = NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin))
-                Dim longorig04 = New XElement("scalefactor")
-                longorig04.Value = NumberText(Projection.OriginScale)
-                Dim long05 = New XElement("falsecoords")
-                long05.Value = NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)
+                projectionElement.SetAttributeValue("method", "Merc")
+                Dim originElement = New XElement("origin")
+                originElement.SetAttributeValue("unit", "deg")
+                originElement.Value = NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin))
+                Dim scaleElement = New XElement("scalefactor")
+                scaleElement.Value = NumberText(Projection.OriginScale)
+                Dim falseCoordsElement = New XElement("falsecoords")
+                falseCoordsElement.Value = NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)
 
-                projectionElement02.Add(long03)
-                projectionElement02.Add(longorig04)
-                projectionElement02.Add(long05)
+                projectionElement.Add(originElement)
+                projectionElement.Add(scaleElement)
+                projectionElement.Add(falseCoordsElement)
 
             Case "LCC1"
 
-                projectionElement02.SetAttributeValue("method", "LCC1")
-                Dim long01 = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
-                long01.SetAttributeValue("unit", "deg")
-                projectionElement02.Add(long01)
-                projectionElement02.Add(New XElement("scalefactor", NumberText(Projection.OriginScale)))
-                projectionElement02.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
+                projectionElement.SetAttributeValue("method", "LCC1")
+                Dim originElement = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
+                originElement.SetAttributeValue("unit", "deg")
+                projectionElement.Add(originElement)
+                projectionElement.Add(New XElement("scalefactor", NumberText(Projection.OriginScale)))
+                projectionElement.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
 
             Case "LCC2"
 
-                projectionElement02.SetAttributeValue("method", "LCC2")
-                Dim long01 = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
-                long01.SetAttributeValue("unit", "deg")
-                projectionElement02.Add(long01)
-                Dim long02 = New XElement("stdparallel", NumberText(MathFunctions.RadDeg(Projection.FirstParallel)) & "," & NumberText(MathFunctions.RadDeg(Projection.SecondParallel)))
-                long02.SetAttributeValue("unit", "deg")
-                projectionElement02.Add(long02)
-                projectionElement02.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
+                projectionElement.SetAttributeValue("method", "LCC2")
+                Dim originElement = New XElement("origin", NumberText(MathFunctions.RadDeg(Projection.LongOrigin)) & "," & NumberText(MathFunctions.RadDeg(Projection.LatOrigin)))
+                originElement.SetAttributeValue("unit", "deg")
+                projectionElement.Add(originElement)
+                Dim parallelElement = New XElement("stdparallel", NumberText(MathFunctions.RadDeg(Projection.FirstParallel)) & "," & NumberText(MathFunctions.RadDeg(Projection.SecondParallel)))
+                parallelElement.SetAttributeValue("unit", "deg")
+                projectionElement.Add(parallelElement)
+                projectionElement.Add(New XElement("falsecoords", NumberText(Projection.FalseEasting) & "," & NumberText(Projection.FalseNorthing)))
 
             ' Any other method is saved as UTM zone 31 north, whatever the projection held.
             Case Else
 
-                projectionElement02.SetAttributeValue("method", "UTM")
-                projectionElement02.Add(New XElement("zone", "31"))
-                projectionElement02.Add(New XElement("hemisphere", "North"))
+                projectionElement.SetAttributeValue("method", "UTM")
+                projectionElement.Add(New XElement("zone", "31"))
+                projectionElement.Add(New XElement("hemisphere", "North"))
 
         End Select
 
 
-        grootElement.Add(projectionElement02)
+        rootElement.Add(projectionElement)
 
 
         'conversion tags
@@ -679,11 +679,11 @@ Public Module CrsFiles
 
         End Select
 
-        grootElement.Add(conversionElement)
+        rootElement.Add(conversionElement)
 
         xdoc.Declaration = New XDeclaration("1.0", "UTF-8", "yes")
 
-        xdoc.Add(grootElement)
+        xdoc.Add(rootElement)
         ' Save overwrites an existing file. IO exceptions propagate, so True is the only value
         ' returned.
         xdoc.Save(FileName, SaveOptions.None)
