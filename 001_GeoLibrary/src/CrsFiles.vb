@@ -75,7 +75,7 @@ Public Module CrsFiles
         Dim UTMzone As Integer = 31
 
         'defaults
-        Dim datumName As String = "WGS 84"
+        Dim ellipsoidName As String = "WGS 84"
         ' These defaults apply to any field absent from the file. An empty file therefore yields
         ' exactly these values.
         Dim ellipsoidID As Integer = 9999
@@ -125,7 +125,7 @@ Public Module CrsFiles
                     Case "ELLIPSOID CODE"
                         ellipsoidID = CInt(Trim(Mid(S, Key + 1)))
                     Case "ELLIPSOID NAME"
-                        datumName = Trim(Mid(S, Key + 1))
+                        ellipsoidName = Trim(Mid(S, Key + 1))
                     Case "ELLIPSOID SEMI MAJOR AXIS"
                         majoraxis = CDbl(Trim(Mid(S, Key + 1)))
                     Case "ELLIPSOID INVERSE FLATTENING"
@@ -184,11 +184,11 @@ Public Module CrsFiles
 
         Finally
             ' Runs on every exit, including the early Return False and any conversion exception.
-            If Not (sr Is Nothing) Then DirectCast(sr, IDisposable).Dispose()
+            If Not (sr Is Nothing) Then sr.Dispose()
         End Try
 
         'convert to Ellipsoid structure 
-        Ellipsoid = New GeoLibrary.Ellipsoid(ellipsoidID, datumName, majoraxis, invflat)
+        Ellipsoid = New GeoLibrary.Ellipsoid(ellipsoidID, ellipsoidName, majoraxis, invflat)
 
         'convert to Projection structure 
         Select Case projmethod
@@ -239,7 +239,7 @@ Public Module CrsFiles
         'loads the description of a new Datum from an XML text file and fills the Datum, Ellipsoid and Projection and Conversion data
 
         'defaults
-        Dim datumName As String = "WGS 84"
+        Dim ellipsoidName As String = "WGS 84"
         Const inidef As String = "nd"
         Dim vers As Decimal
         Dim eps As String = inidef
@@ -299,11 +299,11 @@ Public Module CrsFiles
                 If datEllips.HasElements Then
 
                     ellipsoidID = CInt(datEllips.Element("code").Value)
-                    datumName = datEllips.Element("name").Value
+                    ellipsoidName = datEllips.Element("name").Value
                     majoraxis = NumberValue(datEllips.Element("semimajoraxis").Value)
                     invflat = NumberValue(datEllips.Element("inverseflattening").Value)
 
-                    Ellipsoid = New Ellipsoid(ellipsoidID, datumName, majoraxis, invflat)
+                    Ellipsoid = New Ellipsoid(ellipsoidID, ellipsoidName, majoraxis, invflat)
 
                 End If
 
@@ -327,7 +327,7 @@ Public Module CrsFiles
                     If datprojcs.HasElements Then
 
                         ' Files above version 0.1 must contain projcs. Older files get inidef.
-                        eps = If(CDec(vers) > 0.1, datprojcs.Element("projcs").Value, inidef)
+                        eps = If(vers > 0.1, datprojcs.Element("projcs").Value, inidef)
 
                         ' An unrecognised method leaves Projection as the caller passed it.
                         Select Case UCase(projmethod)
@@ -339,12 +339,13 @@ Public Module CrsFiles
                                 If UCase(Left(hemisphere, 1)) = "N" Then northhemis = True Else northhemis = False
                                 Projection = ProjectionParam.SetUTM(UTMzone, northhemis)
                             Case "TMERC"
-                                Dim dummy As XElement = datprojcs.Element("origin")
-                                latlongunit = dummy.Attribute("unit").Value
+                                Dim angleElement As XElement = datprojcs.Element("origin")
+                                latlongunit = angleElement.Attribute("unit").Value
+                                ' origin holds longitude then latitude, as SaveDatumX writes it.
                                 ' Fewer than two comma-separated values throws and returns False.
-                                datasplit = Split(dummy.Value, ",")
-                                latorig = NumberValue(datasplit(0))
-                                centrallong = NumberValue(datasplit(1))
+                                datasplit = Split(angleElement.Value, ",")
+                                centrallong = NumberValue(datasplit(0))
+                                latorig = NumberValue(datasplit(1))
                                 ' A unit starting with D is converted from degrees. Any other unit
                                 ' is taken as radians.
                                 If UCase(Left(latlongunit, 1)) = "D" Then
@@ -355,17 +356,13 @@ Public Module CrsFiles
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
                                 falseeast = NumberValue(datasplit(0))
                                 falsenorth = NumberValue(datasplit(1))
-                                ' origin holds longitude then latitude as SaveDatumX writes it, so
-                                ' latorig receives the longitude here; passing centrallong first
-                                ' hands SetTMerc latitude then longitude, the same order LoadDatum
-                                ' uses.
-                                Projection = ProjectionParam.SetTMerc(centrallong, latorig, scale, falseeast, falsenorth, eps)
+                                Projection = ProjectionParam.SetTMerc(latorig, centrallong, scale, falseeast, falsenorth, eps)
                             Case "MERC"
-                                Dim dummy As XElement = datprojcs.Element("origin")
-                                latlongunit = dummy.Attribute("unit").Value
-                                datasplit = Split(dummy.Value, ",")
-                                latorig = NumberValue(datasplit(0))
-                                centrallong = NumberValue(datasplit(1))
+                                Dim angleElement As XElement = datprojcs.Element("origin")
+                                latlongunit = angleElement.Attribute("unit").Value
+                                datasplit = Split(angleElement.Value, ",")
+                                centrallong = NumberValue(datasplit(0))
+                                latorig = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
@@ -374,15 +371,13 @@ Public Module CrsFiles
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
                                 falseeast = NumberValue(datasplit(0))
                                 falsenorth = NumberValue(datasplit(1))
-                                ' latorig holds the first origin value, the longitude, so SetMerc
-                                ' receives the longitude as LoadDatum passes it.
-                                Projection = ProjectionParam.SetMerc(latorig, scale, falseeast, falsenorth, eps)
+                                Projection = ProjectionParam.SetMerc(centrallong, scale, falseeast, falsenorth, eps)
                             Case "LCC1"
-                                Dim dummy As XElement = datprojcs.Element("origin")
-                                latlongunit = dummy.Attribute("unit").Value
-                                datasplit = Split(dummy.Value, ",")
-                                latorig = NumberValue(datasplit(0))
-                                centrallong = NumberValue(datasplit(1))
+                                Dim angleElement As XElement = datprojcs.Element("origin")
+                                latlongunit = angleElement.Attribute("unit").Value
+                                datasplit = Split(angleElement.Value, ",")
+                                centrallong = NumberValue(datasplit(0))
+                                latorig = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
@@ -391,23 +386,20 @@ Public Module CrsFiles
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
                                 falseeast = NumberValue(datasplit(0))
                                 falsenorth = NumberValue(datasplit(1))
-                                ' Arguments reach SetLambertConical1parallel as latitude then
-                                ' longitude, because the origin values are read into swapped
-                                ' names.
-                                Projection = ProjectionParam.SetLambertConical1parallel(centrallong, latorig, scale, falseeast, falsenorth, eps)
+                                Projection = ProjectionParam.SetLambertConical1parallel(latorig, centrallong, scale, falseeast, falsenorth, eps)
                             Case "LCC2"
-                                Dim dummy As XElement = datprojcs.Element("origin")
-                                latlongunit = dummy.Attribute("unit").Value
-                                datasplit = Split(dummy.Value, ",")
-                                latorig = NumberValue(datasplit(0))
-                                centrallong = NumberValue(datasplit(1))
+                                Dim angleElement As XElement = datprojcs.Element("origin")
+                                latlongunit = angleElement.Attribute("unit").Value
+                                datasplit = Split(angleElement.Value, ",")
+                                centrallong = NumberValue(datasplit(0))
+                                latorig = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
                                     latorig = MathFunctions.DegRad(latorig)
                                     centrallong = MathFunctions.DegRad(centrallong)
                                 End If
-                                dummy = datprojcs.Element("stdparallel")
-                                latlongunit = dummy.Attribute("unit").Value
-                                datasplit = Split(dummy.Value, ",")
+                                angleElement = datprojcs.Element("stdparallel")
+                                latlongunit = angleElement.Attribute("unit").Value
+                                datasplit = Split(angleElement.Value, ",")
                                 standparA = NumberValue(datasplit(0))
                                 standparB = NumberValue(datasplit(1))
                                 If UCase(Left(latlongunit, 1)) = "D" Then
@@ -417,9 +409,7 @@ Public Module CrsFiles
                                 datasplit = Split(datprojcs.Element("falsecoords").Value, ",")
                                 falseeast = NumberValue(datasplit(0))
                                 falsenorth = NumberValue(datasplit(1))
-                                ' Same swapped order as the other cases, so the call gets
-                                ' latitude, longitude, then the two standard parallels in radians.
-                                Projection = ProjectionParam.SetLambertConical2parallels(centrallong, latorig, standparA, standparB, falseeast, falsenorth, eps)
+                                Projection = ProjectionParam.SetLambertConical2parallels(latorig, centrallong, standparA, standparB, falseeast, falsenorth, eps)
                         End Select
 
                     End If
@@ -444,7 +434,7 @@ Public Module CrsFiles
                     method = UCase(Left(datconv.Attribute("method").Value, 1))
 
                     ' As with projcs, the datum element is required only above version 0.1.
-                    datumeps = If(CDec(vers) > 0.1, datconv.Element("datum").Value, inidef)
+                    datumeps = If(vers > 0.1, datconv.Element("datum").Value, inidef)
 
                     Select Case UCase(Left(method, 1))
 
@@ -700,7 +690,7 @@ Public Module CrsFiles
 
         'Loads the Ellipsoid Datum description from an ESRI .prj file with wkt projection definition
         Dim S As String
-        Dim Temp2 As String
+        Dim paramName As String
 
         Dim delX As Double = 0.0
         Dim delY As Double = 0.0
@@ -715,7 +705,7 @@ Public Module CrsFiles
 
         'defaults
         Const inidef As String = "nd"
-        Dim datumEpsg As String = "CUSTOM"
+        Dim spheroidName As String = "CUSTOM"
         Dim ellEpsg As Integer = 9999
         Dim majoraxis As Double = 6378137.0
         Dim invflat As Double = 298.257223563
@@ -773,7 +763,7 @@ Public Module CrsFiles
             ElseIf (data(i) = "SPHEROID") Then
                 ' A keyword close to the end of the list with fewer following tokens than it reads
                 ' raises IndexOutOfRangeException.
-                datumEpsg = data(i + 1)
+                spheroidName = data(i + 1)
                 majoraxis = NumberValue(data(i + 2))
                 invflat = NumberValue(data(i + 3))
                 i += 3
@@ -810,23 +800,23 @@ Public Module CrsFiles
                 i += 1
             ElseIf (data(i) = "PARAMETER") Then
 
-                Temp2 = LCase(data(i + 1))
+                paramName = LCase(data(i + 1))
 
                 ' Unrecognised parameter names are ignored but still consume their name and value
                 ' tokens.
-                If (Temp2 = "central_meridian") Then
+                If (paramName = "central_meridian") Then
                     centrallong = MathFunctions.DegRad(NumberValue(data(i + 2)))
-                ElseIf (Temp2 = "scale_factor") Then
+                ElseIf (paramName = "scale_factor") Then
                     scale = NumberValue(data(i + 2))
-                ElseIf (Temp2 = "standard_parallel_1") Then
+                ElseIf (paramName = "standard_parallel_1") Then
                     firstparallel = MathFunctions.DegRad(NumberValue(data(i + 2)))
-                ElseIf (Temp2 = "standard_parallel_2") Then
+                ElseIf (paramName = "standard_parallel_2") Then
                     secondparallel = MathFunctions.DegRad(NumberValue(data(i + 2)))
-                ElseIf (Temp2 = "latitude_of_origin") Then
+                ElseIf (paramName = "latitude_of_origin") Then
                     latorig = MathFunctions.DegRad(NumberValue(data(i + 2)))
-                ElseIf (Temp2 = "false_easting") Then
+                ElseIf (paramName = "false_easting") Then
                     falseeast = NumberValue(data(i + 2))
-                ElseIf (Temp2 = "false_northing") Then
+                ElseIf (paramName = "false_northing") Then
                     falsenorth = NumberValue(data(i + 2))
                 End If
 
@@ -852,19 +842,18 @@ Public Module CrsFiles
             Ellipsoid = New Ellipsoid(ellEpsg)
         Else
             ' The ellipsoid is always built from the parsed axis and flattening.
-            Ellipsoid = New Ellipsoid(ellEpsg, datumEpsg, majoraxis, invflat)
+            Ellipsoid = New Ellipsoid(ellEpsg, spheroidName, majoraxis, invflat)
         End If
 
         'convert to Projection structure 
-        proj = projmethod
-        If proj = "UTM" Then
+        If projmethod = "UTM" Then
             Projection = ProjectionParam.SetUTM(utmzone, northhemis)
-        ElseIf proj = "TMerc" Then
+        ElseIf projmethod = "TMerc" Then
             ' All angles are in radians by this point.
             Projection = ProjectionParam.SetTMerc(latorig, centrallong, scale, falseeast, falsenorth, projcs)
-        ElseIf proj = "Merc" Then
+        ElseIf projmethod = "Merc" Then
             Projection = ProjectionParam.SetMerc(centrallong, scale, falseeast, falsenorth, projcs)
-        ElseIf proj = "LCC2" Then
+        ElseIf projmethod = "LCC2" Then
             'assumed 2 standard parallels are different, at all events -> 2SP selected
             If firstparallel <> secondparallel And secondparallel <> 0.0 Then
                 ' Two standard parallels are assumed only when they differ and the second is not
