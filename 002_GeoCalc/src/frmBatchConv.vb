@@ -2,7 +2,6 @@ Imports System.IO
 Imports Microsoft.VisualBasic.FileIO
 Imports GeoLibrary
 Imports ExtendedMath.Formattings
-Imports GeoLibrary.Datum
 Imports System.Math
 
 ''' <summary>
@@ -174,7 +173,7 @@ Public Class frmBatchConv
 
     Private Sub btTestParse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtTestParse.Click
         'parse input
-        Dim Str(MaxCount - 1) As String
+        Dim Fields(MaxCount - 1) As String
         Dim c As Integer
 
         Dim RowIdx As Integer
@@ -186,9 +185,9 @@ Public Class frmBatchConv
             Try
                 ' A missing cell, or one with no value, throws on ToString and is caught, leaving
                 ' an empty field for ParseInput.
-                Str(c) = DgvParsedInput.Rows(RowIdx).Cells(c).Value.ToString
+                Fields(c) = DgvParsedInput.Rows(RowIdx).Cells(c).Value.ToString
             Catch ex As Exception
-                Str(c) = ""
+                Fields(c) = ""
             End Try
         Next
         Dim SrcCol(2) As Integer
@@ -206,7 +205,7 @@ Public Class frmBatchConv
             ' enum's value order. The same holds for every SelectedIndex cast in btConvert_Click.
             Dim AngFmt As DmsFormat = CbAngleFormat.SelectedIndex
             Dim AngSign As DmsSign = CbAngleSign.SelectedIndex
-            Dim Crd As Point3D = ParseInput(Str, SrcCol(0), SrcCol(1), SrcCol(2), AngFmt, AngSign)
+            Dim Crd As Point3D = ParseInput(Fields, SrcCol(0), SrcCol(1), SrcCol(2), AngFmt, AngSign)
             'update parsing results
             lblXparsed.Text = FormatDMS(Crd.X, DmsFormat.LatLon, DmsSign.Suffix, 6, False)
             lblYparsed.Text = FormatDMS(Crd.Y, DmsFormat.LatLon, DmsSign.Suffix, 6, True)
@@ -215,7 +214,7 @@ Public Class frmBatchConv
             lblZparsed.Text = If(SrcCol(2) = 0, "N.A.", FormatNumber(Crd.Z, 4, TriState.True, TriState.False, TriState.False))
         Else
             Dim MetricSgn As MetricSign = CbAngleFormat.SelectedIndex
-            Dim Crd As Point3D = ParseInput(Str, SrcCol(0), SrcCol(1), SrcCol(2), MetricSgn)
+            Dim Crd As Point3D = ParseInput(Fields, SrcCol(0), SrcCol(1), SrcCol(2), MetricSgn)
 
             'update parsing results
             lblXparsed.Text = FormatNumber(Crd.X, 4, TriState.True, TriState.False, TriState.False)
@@ -355,23 +354,22 @@ Public Class frmBatchConv
                     '###
                     OutLine = ""
 
-                    Dim SrcRows As String = sr.ReadLine
-                    Dim splt(0) As String
-                    splt = Split(SrcRows, SrcValSep)
+                    Dim SrcRow As String = sr.ReadLine
+                    Dim Fields(0) As String
+                    Fields = Split(SrcRow, SrcValSep)
 
                     Dim SrcWGS84Coord As Point3D
-                    Dim SrcInCoord As Point3D
                     Dim SrcGeoCoord As Point3D
-                    ' In this branch the parsed values go into SrcInCoord, which the output
-                    ' formats as longitude and latitude. In the other branch they go into
-                    ' SrcGeoCoord, which the output formats as easting and northing. Both branches
-                    ' yield the point handed to UpdateTargetCoords.
+                    Dim SrcMetCoord As Point3D
+                    ' The parsed values go into the geographic or the projected point, as the
+                    ' input is, and UpdateSourceCoords fills the other. Both branches yield the
+                    ' point handed to UpdateTargetCoords.
                     If SrcIsGeo Then
-                        SrcInCoord = ParseInput(splt, SrcCol(0), SrcCol(1), SrcCol(2), InAngFmt, InAngSgn)
-                        SrcWGS84Coord = UpdateSourceCoords(SrcInCoord, True, SrcEllips, SrcProj, SrcShift, SrcGeoCoord, Nothing)
+                        SrcGeoCoord = ParseInput(Fields, SrcCol(0), SrcCol(1), SrcCol(2), InAngFmt, InAngSgn)
+                        SrcWGS84Coord = UpdateSourceCoords(SrcGeoCoord, True, SrcEllips, SrcProj, SrcShift, SrcMetCoord, Nothing)
                     Else
-                        SrcGeoCoord = ParseInput(splt, SrcCol(0), SrcCol(1), SrcCol(2), InMetFmt)
-                        SrcWGS84Coord = UpdateSourceCoords(SrcGeoCoord, False, SrcEllips, SrcProj, SrcShift, SrcInCoord, Nothing)
+                        SrcMetCoord = ParseInput(Fields, SrcCol(0), SrcCol(1), SrcCol(2), InMetFmt)
+                        SrcWGS84Coord = UpdateSourceCoords(SrcMetCoord, False, SrcEllips, SrcProj, SrcShift, SrcGeoCoord, Nothing)
                     End If
 
                     Dim TgtWGS84Coord As Point3D
@@ -385,15 +383,15 @@ Public Class frmBatchConv
                     ' Each output row starts with the input line unchanged. The enabled blocks
                     ' follow in a fixed order: source projected, source geographic, target
                     ' geographic, target projected.
-                    OutLine = SrcRows
+                    OutLine = SrcRow
 
                     'write source metric coords (easting - northing - elevation)
                     If RptFmt.HasSourceMetric Then
-                        Es = FormatMetric(SrcGeoCoord.X, SrcMetSgn, SrcMetDec, False)
-                        No = FormatMetric(SrcGeoCoord.Y, SrcMetSgn, SrcMetDec, True)
+                        Es = FormatMetric(SrcMetCoord.X, SrcMetSgn, SrcMetDec, False)
+                        No = FormatMetric(SrcMetCoord.Y, SrcMetSgn, SrcMetDec, True)
                         ' Grouping is off, so no thousands separator is written: 1234.5 with 3
                         ' decimals becomes 1234.500.
-                        El = FormatNumber(SrcGeoCoord.Z, SrcMetDec, TriState.True, TriState.False, TriState.False)
+                        El = FormatNumber(SrcMetCoord.Z, SrcMetDec, TriState.True, TriState.False, TriState.False)
                         If RptFmt.IsSourceEastFirst Then
                             OutLine = OutLine + SrcValSep + Es + SrcValSep + No
                         Else
@@ -408,11 +406,11 @@ Public Class frmBatchConv
 
                     'write source geographic coords (longitude - latitude - elevation)
                     If RptFmt.HasSourceGeographic Then
-                        Es = FormatDMS(SrcInCoord.X, SrcGeoFmt, SrcAngSgn, SrcGeoDec, False)
-                        No = FormatDMS(SrcInCoord.Y, SrcGeoFmt, SrcAngSgn, SrcGeoDec, True)
+                        Es = FormatDMS(SrcGeoCoord.X, SrcGeoFmt, SrcAngSgn, SrcGeoDec, False)
+                        No = FormatDMS(SrcGeoCoord.Y, SrcGeoFmt, SrcAngSgn, SrcGeoDec, True)
                         ' The elevation in a geographic block uses the angle decimal count, e.g. 4
                         ' decimals turn 1234.5 into 1234.5000.
-                        El = FormatNumber(SrcInCoord.Z, SrcGeoDec, TriState.True, TriState.False, TriState.False)
+                        El = FormatNumber(SrcGeoCoord.Z, SrcGeoDec, TriState.True, TriState.False, TriState.False)
                         If RptFmt.IsSourceLongitudeFirst Then
                             OutLine = OutLine + SrcValSep + Es + SrcValSep + No
                         Else
@@ -502,7 +500,7 @@ Public Class frmBatchConv
             '------------------------------------
 
             '-------------
-            Dim p() As String = New String() {""}
+            Dim FileLines() As String = New String() {""}
             Dim SplitCommas() As String = New String() {""}
             Dim SplitTabs() As String = New String() {""}
             Dim SplitSpaces() As String = New String() {""}
@@ -517,12 +515,12 @@ Public Class frmBatchConv
 
             'count records
             i = 0
-            ' The whole file is kept in p so the separator guess can look at every line and the
-            ' grid can be filled without a second read.
+            ' The whole file is kept in FileLines so the separator guess can look at every line and
+            ' the grid can be filled without a second read.
             Using sr = New StreamReader(SourceFile)
                 While Not sr.EndOfStream
-                    ReDim Preserve p(i)
-                    p(i) = sr.ReadLine
+                    ReDim Preserve FileLines(i)
+                    FileLines(i) = sr.ReadLine
                     i += 1
                 End While
             End Using
@@ -531,11 +529,11 @@ Public Class frmBatchConv
             For c = 0 To i - 1
                 ' Each line is split by all five candidates. A line that lacks a candidate still
                 ' counts as one field for it.
-                SplitCommas = Split(p(c), ",")
-                SplitTabs = Split(p(c), vbTab)
-                SplitSpaces = Split(p(c), " ")
-                SplitSemicommas = Split(p(c), ";")
-                SplitBars = Split(p(c), "|")
+                SplitCommas = Split(FileLines(c), ",")
+                SplitTabs = Split(FileLines(c), vbTab)
+                SplitSpaces = Split(FileLines(c), " ")
+                SplitSemicommas = Split(FileLines(c), ";")
+                SplitBars = Split(FileLines(c), "|")
                 NumColumns(0) = If(NumColumns(0) > SplitCommas.Count, NumColumns(0), SplitCommas.Count)
                 NumColumns(1) = If(NumColumns(1) > SplitTabs.Count, NumColumns(1), SplitTabs.Count)
                 NumColumns(2) = If(NumColumns(2) > SplitSpaces.Count, NumColumns(2), SplitSpaces.Count)
@@ -596,11 +594,11 @@ Public Class frmBatchConv
             Next
 
             'populate table rows
-            For ColIdx = 0 To i - 1
+            For RowIdx = 0 To i - 1
                 ' The chosen separator is the one whose widest line set MaxCount, so no row has
                 ' more fields than the grid has columns. Shorter rows leave their trailing cells
                 ' empty.
-                Splitted = Split(p(ColIdx), SrcValSep)
+                Splitted = Split(FileLines(RowIdx), SrcValSep)
                 DgvParsedInput.Rows.Add(Splitted)
             Next
 
@@ -934,24 +932,24 @@ Public Class frmBatchConv
     Private Sub LblInFile_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblInFile.TextChanged
         Dim Inc As Integer = 1
         Dim OutPath As String
-        Dim Dix As Integer = InStrRev(LblInFile.Text, IO.Path.DirectorySeparatorChar)
-        Dim dir As String = Microsoft.VisualBasic.Left(LblInFile.Text, Dix)
-        Dim Dit As Integer
+        Dim DirIdx As Integer = InStrRev(LblInFile.Text, IO.Path.DirectorySeparatorChar)
+        Dim dir As String = Microsoft.VisualBasic.Left(LblInFile.Text, DirIdx)
+        Dim DotIdx As Integer
         Dim Ext As String
-        Dim rec As String = Microsoft.VisualBasic.Right(LblInFile.Text, Len(LblInFile.Text) - Dix)
-        Dit = InStrRev(rec, ".")
+        Dim FileName As String = Microsoft.VisualBasic.Right(LblInFile.Text, Len(LblInFile.Text) - DirIdx)
+        DotIdx = InStrRev(FileName, ".")
         ' Ext keeps its dot; a name without one has no extension.
-        If Dit = 0 Then Dit = Len(rec) + 1
-        Ext = Mid(rec, Dit)
-        rec = Microsoft.VisualBasic.Left(rec, Dit - 1)
+        If DotIdx = 0 Then DotIdx = Len(FileName) + 1
+        Ext = Mid(FileName, DotIdx)
+        FileName = Microsoft.VisualBasic.Left(FileName, DotIdx - 1)
 
-        OutPath = dir + "GeoConv_" + rec + Ext
+        OutPath = dir + "GeoConv_" + FileName + Ext
 
         ' If that file exists, a counter starting at 1 is added: GeoConv_pts_1.txt, then _2, and
         ' so on until a free name is found.
         If File.Exists(OutPath) Then
             Do
-                OutPath = dir + "GeoConv_" + rec + "_" + CStr(Inc) + Ext
+                OutPath = dir + "GeoConv_" + FileName + "_" + CStr(Inc) + Ext
                 Inc += 1
             Loop Until Not File.Exists(OutPath)
         End If
@@ -968,12 +966,8 @@ Public Class frmBatchConv
     ''' </summary>
     Private Sub BtUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtUpdate.Click
 
-        Dim p() As String = New String() {""}
-        Dim SplitCommas() As String = New String() {""}
-        Dim SplitTabs() As String = New String() {""}
-        Dim SplitSpaces() As String = New String() {""}
-        Dim SplitSemicommas() As String = New String() {""}
-        Dim SplitBars() As String = New String() {""}
+        Dim FileLines() As String = New String() {""}
+        Dim SplitFields() As String = New String() {""}
         Dim NumColumns(4) As Integer
         Dim Splitted() As String = New String() {""}
         Dim i As Integer
@@ -983,16 +977,16 @@ Public Class frmBatchConv
         i = 0
         Using sr = New StreamReader(SourceFile)
             While Not sr.EndOfStream
-                ReDim Preserve p(i)
-                p(i) = sr.ReadLine
+                ReDim Preserve FileLines(i)
+                FileLines(i) = sr.ReadLine
                 i += 1
             End While
         End Using
 
         'pick the maximum number of fields among all records
         For c = 0 To i - 1
-            SplitCommas = Split(p(c), SrcValSep)
-            NumColumns(0) = If(NumColumns(0) > SplitCommas.Count, NumColumns(0), SplitCommas.Count)
+            SplitFields = Split(FileLines(c), SrcValSep)
+            NumColumns(0) = If(NumColumns(0) > SplitFields.Count, NumColumns(0), SplitFields.Count)
         Next
 
         'discover the number of maximum available columns
@@ -1015,9 +1009,9 @@ Public Class frmBatchConv
         Next
 
         'populate table rows
-        For ColIdx = 0 To i - 1
+        For RowIdx As Integer = 0 To i - 1
             ' MaxCount came from this same separator, so no row exceeds the grid's column count.
-            Splitted = Split(p(ColIdx), SrcValSep)
+            Splitted = Split(FileLines(RowIdx), SrcValSep)
             DgvParsedInput.Rows.Add(Splitted)
         Next
 
