@@ -350,7 +350,7 @@ Public Class frmDist
         Dim lat1, lat2 As Double
         Dim lon1, lon2, azi1, azi2, Distance As Double
         Dim GeodesicMask As UInt32 = &H7F80UI ' All the mask to calculate all the coefficients
-        Dim rd As Double = 0  ' Computed reduced length
+        Dim ReducedLength As Double = 0
         Dim M12, M21, S12 As Double ' Geodesic scale and area
 
         ' Convert input Lat/Long in Degree
@@ -360,7 +360,7 @@ Public Class frmDist
         lat2 = RadDeg(P2geo.Y)
 
         arc12 = GeodesicKarney.GenInverse(ActiveEll, lat1, lon1, lat2, lon2, GeodesicMask, Distance, azi1, azi2, _
-                                   rd, M12, M21, S12)
+                                   ReducedLength, M12, M21, S12)
         ' A NaN result is written as the literal text "NaN", not passed through Format.
         If Double.IsNaN(arc12) Then LbKa12.Text = "NaN" Else LbKa12.Text = Format(arc12, "0.000000000")
         If Double.IsNaN(Distance) Then LbKDist.Text = "NaN" Else LbKDist.Text = Format(Distance, "0.000000000")
@@ -368,7 +368,7 @@ Public Class frmDist
         ' example, -30 becomes 330.
         If Double.IsNaN(azi1) Then LbKAzi1.Text = "NaN" Else LbKAzi1.Text = Format(IIf(azi1 < 0, 360 + azi1, azi1), "0.000000000")
         If Double.IsNaN(azi2) Then LbKAzi2.Text = "NaN" Else LbKAzi2.Text = Format(IIf(azi2 < 0, 360 + azi2, azi2), "0.000000000")
-        If Double.IsNaN(rd) Then LbKm12.Text = "NaN" Else LbKm12.Text = Format(rd, "0.000000000")
+        If Double.IsNaN(ReducedLength) Then LbKm12.Text = "NaN" Else LbKm12.Text = Format(ReducedLength, "0.000000000")
         If Double.IsNaN(M12) Then LbKMm12.Text = "NaN" Else LbKMm12.Text = Format(M12, "0.000000000")
         If Double.IsNaN(M21) Then LbKMm21.Text = "NaN" Else LbKMm21.Text = Format(M21, "0.000000000")
         ' S12 is divided by 1,000,000 to match the km2 label. For example, 2,500,000 is shown as

@@ -58,8 +58,7 @@ Public Class frmMain
         'get substring that ends with last "\"
         WorkDir = Strings.Left(WorkDir, lngCharIndex)
         'get the common Ellipsoids that are referenced by the EPSG database     
-        Dim NofEllips As Integer 'Number of Ellipsoids in EPSGellipsoids structure
-        NofEllips = GeoLibrary.EPSGellipsoids.PopulateArray(EPSGellipsoids)
+        GeoLibrary.EPSGellipsoids.PopulateArray(EPSGellipsoids)
 
         'initialize Ellipsoids and projection for computation (EPSG 7030, WGS 84)
         SourceEllipsoid = New Ellipsoid(7030)
