@@ -161,7 +161,7 @@ Public Class frmBatchConv
             Case 0 'comma
                 SrcValSep = ","
             Case 1 'tab
-                SrcValSep = Chr(9)
+                SrcValSep = vbTab
             Case 2 'space
                 SrcValSep = " "
             Case 3 'semicomma

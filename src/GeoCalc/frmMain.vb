@@ -133,8 +133,8 @@ Public Class frmMain
                 End If
             Case "TM"
                 'write informations about projection
-                lblSprj.Text = "TM Origin:" & Formattings.FormatDMS(SourceProjection.LatOrigin, 2, 0, 2, True)
-                lblSprj.Text = lblSprj.Text & " " & Formattings.FormatDMS(SourceProjection.LongOrigin, 2, 0, 2, False)
+                lblSprj.Text = "TM Origin:" & Formattings.FormatDMS(SourceProjection.LatOrigin, Formattings.DmsFormat.Dd, Formattings.DmsSign.PlusMinus, 2, True)
+                lblSprj.Text = lblSprj.Text & " " & Formattings.FormatDMS(SourceProjection.LongOrigin, Formattings.DmsFormat.Dd, Formattings.DmsSign.PlusMinus, 2, False)
                 lblSprj.Text = lblSprj.Text & " Offset:" & Format(SourceProjection.FalseEasting, "0.000")
                 lblSprj.Text = lblSprj.Text & " " & Format(SourceProjection.FalseNorthing, "0.000")
             Case "LCC"
@@ -172,8 +172,8 @@ Public Class frmMain
                 End If
             Case "TM"
                 'write informations about projection
-                lblTprj.Text = "TM Origin:" & Formattings.FormatDMS(TargetProjection.LatOrigin, 2, 2, 2, True)
-                lblTprj.Text = lblTprj.Text & " " & Formattings.FormatDMS(TargetProjection.LongOrigin, 2, 2, 2, False)
+                lblTprj.Text = "TM Origin:" & Formattings.FormatDMS(TargetProjection.LatOrigin, Formattings.DmsFormat.Dd, Formattings.DmsSign.Suffix, 2, True)
+                lblTprj.Text = lblTprj.Text & " " & Formattings.FormatDMS(TargetProjection.LongOrigin, Formattings.DmsFormat.Dd, Formattings.DmsSign.Suffix, 2, False)
                 lblTprj.Text = lblTprj.Text & " Offset:" & Format(TargetProjection.FalseEasting, "0.000")
                 lblTprj.Text = lblTprj.Text & " " & Format(TargetProjection.FalseNorthing, "0.000")
             Case "LCC"
@@ -335,8 +335,8 @@ Public Class frmMain
 
         ' The status bar uses its own fixed format, sign style and 3 decimals, independent of the
         ' combos.
-        StatusLL.Text = Formattings.FormatDMS(WgsGeoPoint.X, 3, 2, 3, False)
-        StatusLL.Text = StatusLL.Text & " " & Formattings.FormatDMS(WgsGeoPoint.Y, 3, 2, 3, True)
+        StatusLL.Text = Formattings.FormatDMS(WgsGeoPoint.X, Formattings.DmsFormat.DdMmSsSymbols, Formattings.DmsSign.Suffix, 3, False)
+        StatusLL.Text = StatusLL.Text & " " & Formattings.FormatDMS(WgsGeoPoint.Y, Formattings.DmsFormat.DdMmSsSymbols, Formattings.DmsSign.Suffix, 3, True)
         StatusLL.Text = StatusLL.Text & " " & Format(WgsGeoPoint.Z, "0.00")
 
         'Target Display part
